@@ -1,0 +1,55 @@
+Partial Class frmTiming
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblTitel As System.Windows.Forms.Label
+    Friend WithEvents spcTim As System.Windows.Forms.SplitContainer
+    Friend WithEvents dgvStartlist As System.Windows.Forms.DataGridView
+    Friend WithEvents spcTimComp As System.Windows.Forms.SplitContainer
+    Friend WithEvents lblCurrent As System.Windows.Forms.Label
+    Friend WithEvents lblFinished As System.Windows.Forms.Label
+    Friend WithEvents dgvFinished As System.Windows.Forms.DataGridView
+    Friend WithEvents cboFinCompFilter As System.Windows.Forms.ComboBox
+    Friend WithEvents lblFinCompFilter As System.Windows.Forms.Label
+    Friend WithEvents lblCount As System.Windows.Forms.Label
+    Friend WithEvents mstTiming As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuGeneral As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsTiming As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmiPRE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiSTART As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiDNS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiDNF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiDSQ As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiNPS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiOK As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPreStart As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRuns As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRun1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRun2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRun3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuInt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuIntNO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInt1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInt2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInt3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblStartlist As System.Windows.Forms.Label
+    Friend WithEvents tsmiDNQ As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lblPort1 As System.Windows.Forms.Label
+    Friend WithEvents lblPort2 As System.Windows.Forms.Label
+    Friend WithEvents lblUSB As System.Windows.Forms.Label
+    Friend WithEvents mnuLoadFisMessages As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPreDns As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStartDnf As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDelRun As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOffTim As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuR1off As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuR2off As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents spPortSB As System.IO.Ports.SerialPort
+    Friend WithEvents lblPortSB As System.Windows.Forms.Label
+    Friend WithEvents timTiming As System.Windows.Forms.Timer
+    Friend WithEvents mnuSB As ToolStripMenuItem
+    Friend WithEvents mnuSBTop As ToolStripMenuItem
+    Friend WithEvents mnuSBCurrent As ToolStripMenuItem
+End Class
