@@ -5,7 +5,7 @@ Module Program
     Public Sub Main()
         AddHandler Application.ThreadException, New _
         ThreadExceptionEventHandler(AddressOf GeneralErrorHandler)
-        Application.Run(New frmMain)
+        Application.Run(frmMain)
     End Sub
 
     Public Sub WriteLog(ByVal line As String)

@@ -315,7 +315,7 @@ Partial Public Class frmBIBs
         dumDataView.RowFilter = "txtR1SToD <> ''"
 
         If dumDataView.Count > 0 Then
-            MessageBox.Show("It is not possible to delete BIB's after timing has started!", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show("It is not possible to delete BIB's after timing has started!", Application.Info.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
 

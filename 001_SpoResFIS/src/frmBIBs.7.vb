@@ -148,7 +148,7 @@ Partial Public Class frmBIBs
         ' Date parts are written without padding: 5 March gives month 3 and day 5.
         xmlWBIBs.WriteElementString("year", "" & Year(sDate) & "")
         xmlWBIBs.WriteElementString("month", "" & Month(sDate) & "")
-        xmlWBIBs.WriteElementString("day", "" & Day(sDate) & "")
+        xmlWBIBs.WriteElementString("day", "" & DateAndTime.Day(sDate) & "")
         ' The same start time goes into both cettime and loctime, unchanged.
         xmlWBIBs.WriteElementString("cettime", sTime)
         xmlWBIBs.WriteElementString("loctime", sTime)

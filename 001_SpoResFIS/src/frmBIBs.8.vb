@@ -6,7 +6,6 @@ Imports System.Security.Authentication
 Imports System.Security.Cryptography.X509Certificates
 Imports System.Xml
 Imports System.Xml.Linq
-Imports SpoResFIS.modMain
 Partial Public Class frmBIBs
     Inherits System.Windows.Forms.Form
 

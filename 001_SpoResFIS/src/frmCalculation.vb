@@ -14,7 +14,7 @@ Public Class frmCalculation
         lblTitel.Text = lblTitel.Text & "   " & My.Settings.strDisc
         ' Left drops the last six characters of the stored file name, so the name must be at least
         ' six characters long.
-        lblFileName.Text = Left(My.Settings.strFileName, (Len(My.Settings.strFileName) - 6))
+        lblFileName.Text = Strings.Left(My.Settings.strFileName, (Len(My.Settings.strFileName) - 6))
 
         'Verbindung mit Datenbank
         clsDB.objConnRAC = clsDB.getConn(Application.StartupPath & "\SpoRes.accdb")

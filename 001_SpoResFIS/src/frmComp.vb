@@ -238,7 +238,7 @@ Public Class frmComp
         ' Each new row is written to the database at once by the Update inside the loop, so rows
         ' copied before a failure stay saved. Codes already present in dgvComp are skipped.
         For Each dgvRowCol In dgvImport.SelectedRows
-            If SearchGridValue(dgvComp, "txtCode", CStr(dgvRowCol.Cells("FIS-Code").Value)) = False Then
+            If clsGeneral.SearchGridValue(dgvComp, "txtCode", CStr(dgvRowCol.Cells("FIS-Code").Value)) = False Then
                 drwCom = dtbCom.NewRow
                 drwCom("txtCode") = dgvRowCol.Cells("FIS-Code").Value
                 drwCom("txtLstName") = dgvRowCol.Cells("Last-Name").Value
@@ -558,7 +558,7 @@ Public Class frmComp
                 Dim dtbRaceCom As DataTable = xls2Datatable(.FileName, "")
 
                 For Each dtwEntry As DataRow In dtbRaceCom.Rows
-                    If SearchGridValue(dgvComp, "txtCode", CStr(dtwEntry.Item("Fiscode"))) = False Then
+                    If clsGeneral.SearchGridValue(dgvComp, "txtCode", CStr(dtwEntry.Item("Fiscode"))) = False Then
 
                         ' Fiscode goes into the filter unquoted, so it is compared as a number
                         ' against the string column. A non-numeric code makes this line throw.

@@ -239,7 +239,7 @@ Public Class frmExport
             ' that datTmp holds when no date is stored.
             If Nz(myRD("datDate"), "") <> Nothing Then
                 .WriteStartElement("Racedate")
-                .WriteElementString("Day", Day(datTmp))
+                .WriteElementString("Day", DateAndTime.Day(datTmp))
                 .WriteElementString("Month", Month(datTmp))
                 .WriteElementString("Year", Year(datTmp))
                 .WriteEndElement() 'Racedate
@@ -1098,7 +1098,7 @@ Public Class frmExport
             End If
             .WriteStartElement("Racedate")
 
-            .WriteElementString("Day", Day(datTmp))
+            .WriteElementString("Day", DateAndTime.Day(datTmp))
             .WriteElementString("Month", Month(datTmp))
             .WriteElementString("Year", Year(datTmp))
             .WriteEndElement() 'Racedate

@@ -73,7 +73,7 @@ Public Class frmProgSet
 
         Array.Copy(ReadBuffer1, Bytes, intBytesRead)
         ' marshall’ing to the GUI thread 
-        Me.BeginInvoke(New ParameterlessSub(Sub() BytesReceived1(Bytes)))
+        Me.BeginInvoke(New MethodInvoker(Sub() BytesReceived1(Bytes)))
         ' start next read operation 
         BeginReadFromStream1()
     End Sub
@@ -98,7 +98,7 @@ Public Class frmProgSet
 
         Array.Copy(ReadBuffer2, Bytes, intBytesRead)
         ' marshall’ing to the GUI thread 
-        Me.BeginInvoke(New ParameterlessSub(Sub() BytesReceived2(Bytes)))
+        Me.BeginInvoke(New MethodInvoker(Sub() BytesReceived2(Bytes)))
         ' start next read operation 
         BeginReadFromStream2()
     End Sub
@@ -500,7 +500,7 @@ Public Class frmProgSet
     ''' Detection returns Nothing, no names are added.
     ''' </summary>
     Private Sub FillCOM(Optional sPort As String = "")
-        Dim port As New clsCOM.clsCOM
+        Dim port As New clsCOM1
         Dim detect() As String
 
 

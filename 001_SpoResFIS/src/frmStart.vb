@@ -19,7 +19,7 @@ Public Class frmStart
             My.Settings.strLicenseCode = ""
             Me.ParentForm.Text = Application.ProductName & " - " & Application.ProductVersion & " - " & "DEMO-Version" & " - " & My.Settings.strRaceFile
         Else
-            If CheckLicense(sName, sCode) = True Then
+            If clsGeneral.CheckLicense(sName, sCode) = True Then
                 Me.ParentForm.Text = Application.ProductName & " - " & Application.ProductVersion & " - " & My.Settings.strRaceFile
             Else
                 Me.ParentForm.Text = Application.ProductName & " - " & Application.ProductVersion & " - " & "DEMO-Version" & " - " & My.Settings.strRaceFile
@@ -80,7 +80,7 @@ Public Class frmStart
         My.Settings.strDisc = ""
         My.Settings.strGender = ""
         Me.ParentForm.Text = Application.ProductName & " - " & Application.ProductVersion & " - " & My.Settings.strRaceFile
-        MainStatusInfo("New race generated!")
+        clsGeneral.MainStatusInfo("New race generated!")
         ' Controls("pnlMain") returns Nothing if the parent has no control of that name, and the
         ' Enabled call then throws.
         Me.ParentForm.Controls("pnlMain").Enabled = True
@@ -248,7 +248,7 @@ Public Class frmStart
         txtLicenseHolder.Text = My.Settings.strLicenseHolder
         txtLicenseCode.Text = My.Settings.strLicenseCode
 
-        If CheckLicense(My.Settings.strLicenseHolder, My.Settings.strLicenseCode) = True Then
+        If clsGeneral.CheckLicense(My.Settings.strLicenseHolder, My.Settings.strLicenseCode) = True Then
             btnRegistration.BackColor = Color.DarkGreen
         Else
             btnRegistration.BackColor = Color.DarkRed
@@ -263,7 +263,7 @@ Public Class frmStart
         Const conTrue As Boolean = True
 
         Dim blnKeyOK = conTrue
-        Dim blnKeyIfo = CheckLicense(txtLicenseHolder.Text, txtLicenseCode.Text)
+        Dim blnKeyIfo = clsGeneral.CheckLicense(txtLicenseHolder.Text, txtLicenseCode.Text)
         If blnKeyIfo = False Then
             My.Settings.strLicenseHolder = "DEMO-Version"
             My.Settings.strLicenseCode = ""

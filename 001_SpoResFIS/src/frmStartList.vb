@@ -1,7 +1,5 @@
 Imports System.Drawing
 Imports combit.ListLabel22
-Imports combit.ListLabel22.DataProviders
-Imports combit.ListLabel22.DataProviders.Dataset
 
 ''' <summary>
 ''' Picks a query and a List &amp; Label project per button. It then prints into the embedded

@@ -6,7 +6,6 @@ Imports System.Threading
 Imports System.IO
 Imports System.IO.Ports
 Imports System.Xml
-Imports ICSharpCode.SharpZipLib.Checksums
 Imports ICSharpCode.SharpZipLib.Core
 Imports ICSharpCode.SharpZipLib.Zip
 Imports ICSharpCode.SharpZipLib.BZip2
@@ -15,7 +14,6 @@ Partial Public Class frmTiming
     Inherits System.Windows.Forms.Form
 
 #Region "Declarations"
-    Private Property InfoSystemServer() As valdaLio
 
 #End Region
 
@@ -364,30 +362,30 @@ Partial Public Class frmTiming
     Private Sub lblPortSB_DoubleClick(sender As Object, e As EventArgs) Handles lblPortSB.DoubleClick
         Select Case PortOpen(frmMain.spSB, "SB")
             Case True
-                MainStatusInfo("Port 'Scoreboard' opened!")
+                clsGeneral.MainStatusInfo("Port 'Scoreboard' opened!")
             Case False
-                MainStatusInfo("Port 'Scoreboard' closed!")
+                clsGeneral.MainStatusInfo("Port 'Scoreboard' closed!")
         End Select
     End Sub
 
     Private Sub lblPort1_DoubleClick(sender As Object, e As EventArgs) Handles lblPort1.DoubleClick
         Select Case PortOpen(spPort1, "1")
             Case True
-                MainStatusInfo("Port 1 opened!")
+                clsGeneral.MainStatusInfo("Port 1 opened!")
                 ' Reading starts only after PortOpen reports that the port opened.
                 BeginReadFromStream1()
             Case False
-                MainStatusInfo("Port 1 closed!")
+                clsGeneral.MainStatusInfo("Port 1 closed!")
         End Select
     End Sub
 
     Private Sub lblPort2_DoubleClick(sender As Object, e As EventArgs) Handles lblPort2.DoubleClick
         Select Case PortOpen(spPort2, "2")
             Case True
-                MainStatusInfo("Port 2 opened!")
+                clsGeneral.MainStatusInfo("Port 2 opened!")
                 BeginReadFromStream2()
             Case False
-                MainStatusInfo("Port 2 closed!")
+                clsGeneral.MainStatusInfo("Port 2 closed!")
         End Select
     End Sub
 

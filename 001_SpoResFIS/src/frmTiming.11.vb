@@ -262,15 +262,11 @@ Partial Public Class frmTiming
 		' handle to exist.
 		Me.Invoke(Sub()
 					  If Not bConnected Then
-						  lblFisConn.Text = "Not Connected"
-						  lblFisConn.ForeColor = Color.Red
-						  btnFisConnection.BackColor = Color.DarkRed
-						  btnFisConnection.ForeColor = Color.White
+						  btnFisConnOpen.Text = "open connection"
+						  btnFisConnOpen.BackColor = Color.IndianRed
 					  Else
-						  lblFisConn.Text = "Connected"
-						  lblFisConn.ForeColor = Color.DarkGreen
-						  btnFisConnection.BackColor = Color.DarkGreen
-						  btnFisConnection.ForeColor = Color.White
+						  btnFisConnOpen.Text = "close connection"
+						  btnFisConnOpen.BackColor = Color.PaleGreen
 					  End If
 				  End Sub)
 	End Sub

@@ -1,9 +1,7 @@
 Imports System.Data.OleDb
 Imports System.Math
-Imports clsCOM
 
 Imports System.Windows
-Imports AlgeTimyUsb
 
 
 Partial Public Class frmTiming

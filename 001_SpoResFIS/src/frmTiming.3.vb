@@ -89,7 +89,7 @@ Partial Public Class frmTiming
             ' Invoke puts the label update on the UI thread. If the form is already disposed,
             ' Invoke throws, and that is caught here.
             Me.Invoke(Sub()
-                          Me.tslInfoSystemClients.Text = $"InfoSystem Connections: {server.ClientInfoList.Count}"
+                          SetMainStatusInfo(server.ConnectedClientsCount)
                       End Sub)
         Catch ex As Exception
 

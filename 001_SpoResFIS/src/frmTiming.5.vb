@@ -1,13 +1,6 @@
 Imports System.Data
 
-Imports nsDNS
-Imports nsEvalTimer
 Imports SpoResFIS.clsConvertTime
-Imports SpoResFIS.ListMenu
-Imports SpoResFIS.SystemEntryList
-Imports sportsResults4
-Imports SpoResFIS.ConfigData
-Imports SpoResFIS.SportsRes
 
 Partial Public Class frmTiming
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,3 @@
-Imports Alge.Timing
 Imports System.IO.Ports
 
 Partial Public Class frmTiming

@@ -400,7 +400,7 @@ Partial Public Class frmTiming
     Private Sub tsmiOK_Click(sender As Object, e As EventArgs) Handles tsmiOK.Click
         ' OK needs a finish time for the current run. Without one, nothing changes.
         If rwStatus(0)("numR" & CStr(iRuns) & "FT") Is DBNull.Value Then
-            MainStatusInfo("Competitor has no finish-time!")
+            clsGeneral.MainStatusInfo("Competitor has no finish-time!")
             Exit Sub
         End If
         rwStatus(0)("txtStatusT") = "OK" & CStr(iRuns)
@@ -411,7 +411,7 @@ Partial Public Class frmTiming
         Call SetDiffRankRun(iRuns)
         Call SetDiffRankTotal()
 
-        MainStatusInfo("BIB " & rwStatus(0)("numBIB") & " run " & CStr(iRuns) & ": OK")
+        clsGeneral.MainStatusInfo("BIB " & rwStatus(0)("numBIB") & " run " & CStr(iRuns) & ": OK")
     End Sub
 #End Region 'Local status setting 
 
