@@ -48,7 +48,7 @@ CREATE TABLE tabRac (
     txtRacName2 TEXT COLLATE NOCASE,
     txtPlace TEXT COLLATE NOCASE,
     txtArea TEXT COLLATE NOCASE,
-    datDate DATETIME,
+    datDate TEXT,
     txtCodex TEXT COLLATE NOCASE,
     txtRacCat TEXT COLLATE NOCASE,
     txtDiscID TEXT COLLATE NOCASE,

@@ -1,0 +1,33 @@
+''' <summary>
+''' Answers the next dialog the program opens, as a user would: a timer on the test's thread finds
+''' the dialog window, types a file name where one is asked for, and presses the named button.
+''' </summary>
+Friend Module Dialogs
+
+    Friend Sub AnswerDialog(ByVal button As String, Optional ByVal fileName As String = Nothing)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms
+                    If f.GetType().Namespace = "SpoResFIS" Then Continue For
+                    Dim target = AllControls(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text = button)
+                    If target Is Nothing Then Continue For
+                    timer.Stop()
+                    If fileName IsNot Nothing Then AllControls(f).Where(Function(c) c.GetType() Is GetType(ComboBox)).Last().Text = fileName
+                    target.PerformClick()
+                    Return
+                Next
+            End Sub
+        timer.Start()
+    End Sub
+
+    Private Iterator Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
+        For Each c As Control In parent.Controls
+            Yield c
+            For Each d In AllControls(c)
+                Yield d
+            Next
+        Next
+    End Function
+
+End Module
