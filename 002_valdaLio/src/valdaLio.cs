@@ -23,9 +23,6 @@ namespace valdaLio
         List<Connections> Clients;
         int iPort;
 
-        private TcpClient tcpInfo;
-        private NetworkStream InfoStream;
-
         public valdaLio(int Port)
         {
             Clients = new List<Connections>();
@@ -38,9 +35,10 @@ namespace valdaLio
         {
             try
             {
-                tcpInfo = new TcpClient();
-                await tcpInfo.ConnectAsync(this.IPAdress.Any().ToString(), iPort);
-                InfoStream = tcpInfo.GetStream();
+                tcpListener = new TcpListener(IPAddress.Any, iPort);
+                tcpListener.Start();
+                thrdListener = new Thread(() => thrdRunTcpListener(tcpListener));
+                thrdListener.Start();
                 if (ServerOn != null)
                     ServerOn(this, true);
             }
@@ -62,7 +60,8 @@ namespace valdaLio
                     // The first line a client sends becomes its ClientInfo name. Until that line
                     // arrives, the accept loop is blocked and no other client can connect.
                     con.ClientInfo = con.streamR.ReadLine();
-                    Clients.Add(con);
+                    lock (Clients)
+                        Clients.Add(con);
                     // Each connection gets its own reader thread. A null argument becomes a
                     // default Connections.
                     Thread thrdConLister = new Thread(new ParameterizedThreadStart(o => ListenToConnection(o == null ? default(Connections) : (Connections)o)));
@@ -84,15 +83,18 @@ namespace valdaLio
             {
                 try
                 {
-                    // Only an exception ends this loop and removes the client. Every line
-                    // received, including the sender's own, is echoed to all clients with the
-                    // sender's name in front.
+                    // A closed connection (no more lines) or an exception ends this loop and
+                    // removes the client. Every line received, including the sender's own, is
+                    // echoed to all clients with the sender's name in front.
                     string sInput = con.streamR.ReadLine();
+                    if (sInput == null)
+                        throw new IOException("Connection closed");
                     SendToAll(con.ClientInfo + ": " + sInput);
                 }
                 catch (System.Exception)
                 {
-                    Clients.Remove(con);
+                    lock (Clients)
+                        Clients.Remove(con);
 
                     // The count passed here is taken after the removal.
                     if (ClientsChanged != null)
@@ -127,7 +129,9 @@ namespace valdaLio
         public void SendToAll(string sMessage)
         {
             // Write failures are swallowed per client, so one broken connection does not stop
-            // delivery to the rest.
+            // delivery to the rest. Clients is locked, as connections come and go on their own
+            // threads.
+            lock (Clients)
             foreach (Connections con in Clients)
                 try
                 {
@@ -138,21 +142,17 @@ namespace valdaLio
                 {
                 }
         }
-        public async void SendToOne(string sMessage, string sClientInfo)
+        public void SendToOne(string sMessage, string sClientInfo)
         {
             try
             {
 
                 // Matching is an exact ClientInfo comparison, so every client sharing that name
                 // receives the message.
+                lock (Clients)
                 foreach (Connections con in Clients)
                     if (con.ClientInfo == sClientInfo)
                     {
-                        // The UTF-8 bytes go to InfoStream with no line terminator; the client
-                        // itself receives the text as a line.
-                        Byte[] bytes = Encoding.UTF8.GetBytes(sMessage);
-                        await InfoStream.WriteAsync(bytes, 0, bytes.Length);
-                        await InfoStream.FlushAsync();
                         con.streamW.WriteLine(sMessage);
                         con.streamW.Flush();
                     }
