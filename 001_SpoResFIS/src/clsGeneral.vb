@@ -41,7 +41,7 @@ Public Class clsGeneral
         Dim RowCount As Integer = 0
 
         Try
-            If dtg.Rows.Count - 1 = 0 Then
+            If dtg.Rows.Count - 1 = 0 OrElse dtg.CurrentRow Is Nothing Then
                 RowIndex = 0
             Else
                 RowIndex = dtg.CurrentRow.Index + 1

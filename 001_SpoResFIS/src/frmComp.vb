@@ -288,9 +288,9 @@ Public Class frmComp
                 If dgvComp.SelectedRows.Count > 0 Then
 
                     For Each dgvrRec In dgvComp.SelectedRows
-                        ' Removing a bound grid row deletes the underlying DataRow, which the
+                        ' Removing the bound row from the binding source deletes the underlying DataRow, which the
                         ' Update below sends as a DELETE.
-                        dgvComp.Rows.Remove(dgvrRec)
+                        objBS.Remove(dgvrRec.DataBoundItem)
                     Next
 
                 End If
@@ -786,8 +786,8 @@ Public Class frmComp
 
             For Each drwComp In dtbComp.Rows
                 Try
-                    ' A code not in the list makes objDV(0) throw, and the Catch stores the text
-                    ' "9.999,99". The filter is reset only on success, so after the loop the
+                    ' A code not in the list makes objDV(0) throw, and the Catch stores the
+                    ' points 9999.99. The filter is reset only on success, so after the loop the
                     ' import grid may stay filtered to the last missing code.
                     objDV.RowFilter = "[FIS-Code] = " & drwComp.Item("txtCode")
                     ' Items 6 and 7 are Points and Position, by column order.
@@ -795,7 +795,7 @@ Public Class frmComp
                     drwComp.Item("numPtsActPos") = objDV(0).Item(7)
                     objDV.RowFilter = ""
                 Catch
-                    drwComp.Item("numPtsAct") = "9.999,99"
+                    drwComp.Item("numPtsAct") = 9999.99
                 End Try
             Next
         End If

@@ -701,7 +701,7 @@ Public Class frmRacInf
         End If
     End Sub
 
-    Private Sub cboDisc_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDisc.TextChanged
+    Private Sub cboDisc_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDisc.TextChanged, cboDisc.SelectedIndexChanged
         ' Also fires when the binding loads the row. When no item is selected, SelectedItem is
         ' Nothing and that is stored.
         My.Settings.strDisc = Me.cboDisc.SelectedItem

@@ -1,10 +1,15 @@
 ' Stand-in for System.Data.OleDb and the Access database engine (Windows-only; Mono's OleDb is not
 ' implemented). Only the classes and members that SpoResFIS calls. An .accdb file is an SQLite file
-' under its own name; the work is handed on to Mono.Data.Sqlite. The Access SQL that the program
-' sends is turned into SQLite's in one place, OleDbCommand.ToSqlite.
+' under its own name; the work is handed on to Mono.Data.Sqlite. The two other sources the program
+' opens through OLE DB, an Excel workbook (read with ExcelDataReader; sheets become tables named like
+' Sheet1$) and a folder of text files (each file becomes a table named like COM.csv), are loaded into
+' an in-memory SQLite database. The Access SQL that the program sends is turned into SQLite's in one
+' place, OleDbCommand.ToSqlite.
 Imports System.Data.Common
 Imports System.IO
+Imports System.Globalization
 Imports System.Text.RegularExpressions
+Imports ExcelDataReader
 Imports Mono.Data.Sqlite
 
 Namespace Global.System.Data.OleDb
@@ -74,10 +79,73 @@ Namespace Global.System.Data.OleDb
         End Property
 
         Public Overrides Sub Open()
-            Dim file As String = DataSource
-            If Not IO.File.Exists(file) Then Throw New OleDbException("Could not find file '" & file & "'.")
-            Inner = New SqliteConnection("Data Source=" & file & ";Version=3;")
+            Dim builder As New OleDbConnectionStringBuilder With {.ConnectionString = strConnection}
+            Dim file As String = builder.DataSource
+            Dim props As String = If(builder.ContainsKey("Extended Properties"), CStr(builder("Extended Properties")), "")
+            Dim isText As Boolean = props.StartsWith("text", StringComparison.OrdinalIgnoreCase)
+            If Not If(isText, Directory.Exists(file), IO.File.Exists(file)) Then Throw New OleDbException("Could not find file '" & file & "'.")
+            If props = "" Then
+                Inner = New SqliteConnection("Data Source=" & file & ";Version=3;")
+                Inner.Open()
+                Return
+            End If
+            Inner = New SqliteConnection("Data Source=:memory:;Version=3;")
             Inner.Open()
+            If isText Then
+                Dim delimiter As Char = If(props.IndexOf("TabDelimited", StringComparison.OrdinalIgnoreCase) >= 0, ControlChars.Tab, ","c)
+                For Each f In Directory.GetFiles(file).Where(Function(n) n.EndsWith(".csv", StringComparison.OrdinalIgnoreCase) OrElse n.EndsWith(".txt", StringComparison.OrdinalIgnoreCase))
+                    Dim lines = IO.File.ReadAllLines(f).Where(Function(l) l <> "").Select(Function(l) CType(l.Split(delimiter).Select(Function(v) v.Trim(""""c)).ToArray(), Object())).ToList()
+                    If lines.Count > 0 Then LoadTable(Path.GetFileName(f), lines)
+                Next
+            Else
+                Using stream As New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+                    Using reader = ExcelReaderFactory.CreateReader(stream)
+                        Do
+                            Dim rows As New List(Of Object())
+                            While reader.Read()
+                                Dim values(reader.FieldCount - 1) As Object
+                                reader.GetValues(values)
+                                rows.Add(values)
+                            End While
+                            If rows.Count > 0 Then LoadTable(reader.Name & "$", rows)
+                        Loop While reader.NextResult()
+                    End Using
+                End Using
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' One table from a header row and data rows. A column whose values are all numbers is a
+        ''' number column, every other one text; empty cells are NULL, unnamed columns F1, F2, ...
+        ''' </summary>
+        Private Sub LoadTable(ByVal name As String, ByVal rows As List(Of Object()))
+            Dim width As Integer = rows.Max(Function(r) r.Length)
+            Dim cells = rows.Select(Function(r) Enumerable.Range(0, width).Select(Function(i) If(i < r.Length AndAlso Convert.ToString(r(i), CultureInfo.InvariantCulture) <> "", r(i), Nothing)).ToArray()).ToList()
+            Dim columns As New List(Of String)
+            Dim numeric As New List(Of Boolean)
+            For i As Integer = 0 To width - 1
+                Dim title As String = Convert.ToString(cells(0)(i), CultureInfo.InvariantCulture)
+                columns.Add(If(title = "" OrElse columns.Contains(title), "F" & (i + 1), title))
+                Dim col As Integer = i
+                numeric.Add(cells.Skip(1).All(Function(r) r(col) Is Nothing OrElse Double.TryParse(Convert.ToString(r(col), CultureInfo.InvariantCulture), NumberStyles.Float, CultureInfo.InvariantCulture, Nothing)))
+            Next
+            Dim ddl = columns.Select(Function(c, i) "[" & c & "] " & If(numeric(i), "DOUBLE", "TEXT COLLATE NOCASE"))
+            Using cmd As New SqliteCommand("CREATE TABLE [" & name & "] (" & String.Join(", ", ddl) & ")", Inner)
+                cmd.ExecuteNonQuery()
+            End Using
+            Using tx = Inner.BeginTransaction()
+                For Each r In cells.Skip(1)
+                    Using cmd As New SqliteCommand("INSERT INTO [" & name & "] VALUES (" & String.Join(", ", Enumerable.Repeat("?", width)) & ")", Inner)
+                        For i As Integer = 0 To width - 1
+                            Dim v As Object = If(r(i), DBNull.Value)
+                            If numeric(i) AndAlso r(i) IsNot Nothing Then v = Double.Parse(Convert.ToString(r(i), CultureInfo.InvariantCulture), CultureInfo.InvariantCulture)
+                            cmd.Parameters.Add(New SqliteParameter() With {.Value = v})
+                        Next
+                        cmd.ExecuteNonQuery()
+                    End Using
+                Next
+                tx.Commit()
+            End Using
         End Sub
 
         Public Overrides Sub Close()
@@ -273,7 +341,12 @@ Namespace Global.System.Data.OleDb
             For i As Integer = 0 To source.FieldCount - 1
                 Dim name As String = source.GetName(i)
                 If dt.Columns.Contains(name) Then name &= i
-                dt.Columns.Add(name, source.GetFieldType(i))
+                Dim type As Type = GetType(Object)
+                Try
+                    type = source.GetFieldType(i)
+                Catch ex As Exception
+                End Try
+                dt.Columns.Add(name, type)
             Next
             Dim values(source.FieldCount - 1) As Object
             While source.Read()
@@ -452,6 +525,20 @@ Namespace Global.System.Data.OleDb
 
         Protected Overrides Sub OnRowUpdating(ByVal value As RowUpdatingEventArgs)
             RaiseEvent RowUpdating(Me, value)
+        End Sub
+
+        ''' <summary>An inserted row takes the key the database gave it, so that later updates of the row find it.</summary>
+        Protected Overrides Sub OnRowUpdated(ByVal value As RowUpdatedEventArgs)
+            Dim insert = Regex.Match(If(value.Command?.CommandText, ""), "^INSERT INTO \[?(\w+)")
+            If value.StatementType <> StatementType.Insert OrElse value.Status <> UpdateStatus.Continue OrElse Not insert.Success Then Return
+            Dim conn = CType(value.Command.Connection, OleDbConnection).Inner
+            Using cmd As New SqliteCommand("SELECT name, last_insert_rowid() FROM pragma_table_info('" & insert.Groups(1).Value & "') WHERE pk = 1", conn)
+                Using rd = cmd.ExecuteReader()
+                    If rd.Read() AndAlso value.Row.Table.Columns.Contains(rd.GetString(0)) AndAlso value.Row.IsNull(rd.GetString(0)) Then
+                        value.Row(rd.GetString(0)) = rd.GetInt64(1)
+                    End If
+                End Using
+            End Using
         End Sub
     End Class
 

@@ -21,6 +21,11 @@ Friend Module Dialogs
         timer.Start()
     End Sub
 
+    ''' <summary>A control that the form's designer declares Private, by its name.</summary>
+    Friend Function Control(Of T)(ByVal form As Form, ByVal name As String) As T
+        Return CType(form.GetType().GetField("_" & name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form), T)
+    End Function
+
     Private Iterator Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
         For Each c As Control In parent.Controls
             Yield c

@@ -18,8 +18,8 @@ Public Class RaceTests
     ''' <summary>Opens the main window with the Start screen, and makes a new race through Start > Create.</summary>
     Friend Shared Function CreateRace() As frmStart
         Main.Show()
-        Settings.blnRaceSaved = True
         Main.ShowWindow(frmMain.enumWindows.Start)
+        Settings.blnRaceSaved = True
         Dim start = CType(Main.MdiChildren.Single(), frmStart)
         start.mnuCreate.PerformClick()
         Application.DoEvents()
