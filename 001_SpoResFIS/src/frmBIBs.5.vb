@@ -275,6 +275,7 @@ Partial Public Class frmBIBs
 
         Dim blnConnected As Boolean = tcpFIS IsNot Nothing
         Invoke(Sub()
+                   UpdateUI()
                End Sub)
 
     End Sub

@@ -178,6 +178,8 @@ Public Class frmComp
     ''' </summary>
     Private Sub frmComp_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         'Saving all changes made in the dataset
+        ' A new row that the grid holds open but nobody typed into is dropped, not saved blank.
+        If Not dgvComp.IsCurrentRowDirty Then objBS.CancelEdit()
         objBS.EndEdit()
         ' Edits made by the format and points menus live only in the dataset and are written to
         ' the database here, on close.
@@ -275,6 +277,7 @@ Public Class frmComp
     Private Sub dgvComp_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles dgvComp.KeyDown
         'Removing the selected row
         Dim ds As DataSet = objBS.DataSource
+        If Not dgvComp.IsCurrentRowDirty Then objBS.CancelEdit()
         objBS.EndEdit()
 
         'Dataview will be deleted

@@ -1,0 +1,109 @@
+Imports SpoResFIS
+Imports Tests.RaceTests
+Imports Tests.CompetitorTests
+
+''' <summary>The BIBs screen, on the four men of the test points list entered through the Competitors screen.</summary>
+Public Class BibTests
+
+    ''' <summary>A GS race for men with HUBER (12.5), MEIER (8.25), ROSSI (30.1) and DUPONT (no points); the BIBs screen open.</summary>
+    Friend Shared Function RaceWithCompetitors() As frmBIBs
+        Dim comp = ImportPointsList()
+        ImportCompetitors(comp, "HUBER", "MEIER", "ROSSI", "DUPONT")
+        Return OpenScreen(Of frmBIBs)(frmMain.enumWindows.BIBs)
+    End Function
+
+    Friend Shared Function Column(ByVal name As String, ByVal sql As String) As Dictionary(Of String, Object)
+        Return Query(sql).Rows.Cast(Of DataRow).ToDictionary(Function(r) CStr(r("txtLstName")), Function(r) r(name))
+    End Function
+
+    <Fact>
+    Public Sub FisDrawGivesRandomBibsToTheFirstGroupThenByPoints()
+        Dim bibs = RaceWithCompetitors()
+        bibs.txtLimit1.Text = "2"
+        bibs.txtFstBIB.Text = "1"
+        bibs.rbtDrawRnd.Checked = True
+        bibs.btnPrepareFIS.PerformClick()
+        bibs.btnDrawFIS.PerformClick()
+        Dim grp = Column("numDrawGrp", "SELECT * FROM tabCom")
+        Assert.Equal({1.0, 1.0, 2.0, 3.0}, {grp("MEIER"), grp("HUBER"), grp("ROSSI"), grp("DUPONT")})
+        Dim bib = Column("numBIB", "SELECT * FROM tabCom")
+        Assert.Equal({1.0, 2.0}, {bib("MEIER"), bib("HUBER")}.OrderBy(Function(b) b).ToArray())
+        Assert.Equal(3.0, bib("ROSSI"))
+        Assert.Equal(4.0, bib("DUPONT"))
+        Assert.Equal("PRE1", Column("txtStatus1", "SELECT * FROM tabCom")("ROSSI"))
+
+        bibs.btnDeleteDraw.PerformClick()
+        bibs.btnDelete.PerformClick()
+        Assert.True(Query("SELECT * FROM tabCom WHERE numBIB IS NOT NULL OR numDrawGrp IS NOT NULL").Rows.Count = 0)
+    End Sub
+
+    <Theory>
+    <InlineData("SG")>
+    <InlineData("GS")>
+    Public Sub EcDrawOrdersAndNumbersEveryCompetitor(ByVal discipline As String)
+        Dim comp = ImportPointsList()
+        ImportCompetitors(comp, "HUBER", "MEIER", "ROSSI", "DUPONT")
+        For Each item In {comp.mnuImpFISEcPoints, comp.mnuImpFISEcOaPoints}
+            AnswerDialog("Open", DataFile("ec-standings.xlsx"))
+            item.PerformClick()
+        Next
+        Settings.strDisc = discipline
+        Dim bibs = OpenScreen(Of frmBIBs)(frmMain.enumWindows.BIBs)
+        bibs.btnPrepareEC.PerformClick()
+        bibs.btnHighlightDrawGroups.PerformClick()
+        bibs.btnDrawEC.PerformClick()
+        Main.ShowWindow(frmMain.enumWindows.Start)
+        Dim bib = Column("numBIB", "SELECT * FROM tabCom")
+        Assert.Equal(4, bib.Values.Where(Function(b) b IsNot DBNull.Value).Distinct().Count())
+    End Sub
+
+    <Fact>
+    Public Sub ManualBibsAndGridEditsRefuseDuplicates()
+        Dim bibs = RaceWithCompetitors()
+        bibs.txtBIB.Text = "7"
+        bibs.cboName.SelectedValue = CLng(Query("SELECT CompID FROM tabCom WHERE txtLstName = 'ROSSI'").Rows(0)(0))
+        bibs.btnOK.PerformClick()
+        Assert.Equal("8", bibs.txtBIB.Text)
+        bibs.txtBIB.Text = "7"
+        AnswerDialog("OK")
+        bibs.btnOK.PerformClick()
+        Assert.Equal("7", bibs.txtBIB.Text)
+
+        Dim meier = bibs.dgvBIBs.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Name").Value).StartsWith("MEIER"))
+        bibs.dgvBIBs.CurrentCell = meier.Cells("numBIB")
+        AnswerDialog("OK")
+        bibs.dgvBIBs.BeginEdit(True)
+        bibs.dgvBIBs.EditingControl.Text = "7"
+        Assert.False(bibs.dgvBIBs.EndEdit())
+        Assert.Equal("BIB 7 already exists!", meier.ErrorText)
+        bibs.dgvBIBs.CancelEdit()
+
+        Main.ShowWindow(frmMain.enumWindows.Start)
+        Dim com = Query("SELECT * FROM tabCom WHERE numBIB IS NOT NULL")
+        Assert.Equal("ROSSI", com.Rows.Cast(Of DataRow).Single()("txtLstName"))
+        Assert.Equal(7.0, com.Rows(0)("numR1N"))
+    End Sub
+
+    <Fact>
+    Public Sub SecondRunOrderReversesTheBestAndLeavesOutTheRest()
+        Dim bibs = RaceWithCompetitors()
+        Dim conn = clsDB.getConn(Application.StartupPath & "\SpoRes.accdb")
+        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', numT1R = 1, numBIB = 2 WHERE txtLstName = 'MEIER'")
+        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', numT1R = 2, numBIB = 1 WHERE txtLstName = 'HUBER'")
+        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', numT1R = 3, numBIB = 3 WHERE txtLstName = 'ROSSI'")
+        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'DNF1', numBIB = 4 WHERE txtLstName = 'DUPONT'")
+        conn.Close()
+        bibs = OpenScreen(Of frmBIBs)(frmMain.enumWindows.BIBs)
+        bibs.tbcBIBs.SelectedIndex = 1
+        bibs.txtCompReverse2.Text = "2"
+        bibs.txtCompLimit2.Text = "2"
+        bibs.btnPrepareRun2.PerformClick()
+        Main.ShowWindow(frmMain.enumWindows.Start)
+        Assert.True(Settings.blnPreRun2)
+        Dim n2 = Column("numR2N", "SELECT * FROM tabCom")
+        Assert.Equal({1.0, 2.0}, {n2("HUBER"), n2("MEIER")})
+        Dim status = Column("txtStatus2", "SELECT * FROM tabCom")
+        Assert.Equal({"PRE2", "DNQ2", "DNF1"}, {status("HUBER"), status("ROSSI"), status("DUPONT")})
+    End Sub
+
+End Class
