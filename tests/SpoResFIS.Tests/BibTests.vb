@@ -106,4 +106,45 @@ Public Class BibTests
         Assert.Equal({"PRE2", "DNQ2", "DNF1"}, {status("HUBER"), status("ROSSI"), status("DUPONT")})
     End Sub
 
+    <Fact>
+    Public Sub LiveDrawPacketsReachTheHostAndAreAcknowledged()
+        Dim comp = ImportPointsList()
+        ImportCompetitors(comp, "HUBER", "MEIER", "ROSSI", "DUPONT")
+        Dim info = OpenScreen(Of frmRacInf)(frmMain.enumWindows.RacInf)
+        info.txtCodex.Text = "1234"
+        info.ValidateChildren()
+        Dim runs = OpenScreen(Of frmRuns)(frmMain.enumWindows.Runs)
+        runs.txtR1StT.Text = "10:00"
+        runs.ValidateChildren()
+        Dim bibs = OpenScreen(Of frmBIBs)(frmMain.enumWindows.BIBs)
+        bibs.txtLimit1.Text = "2"
+        bibs.btnPrepareFIS.PerformClick()
+        Using host As New FisHost()
+            bibs.btnFisConnOpen.PerformClick()
+            FisHost.Pump(Function() bibs.btnInitialDraw.Enabled)
+            Assert.Equal("close connection", bibs.btnFisConnOpen.Text)
+            Dim packets = CType(GetType(frmBIBs).GetField("fisPackets", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(bibs), List(Of FisPacket))
+
+            AnswerDialog("OK")
+            bibs.btnInitialDraw.PerformClick()
+            FisHost.Pump(Function() packets.Count = 5 AndAlso packets.All(Function(p) p.Acknowledged))
+            bibs.dgvBIBs.CurrentCell = bibs.dgvBIBs.Rows(0).Cells("numBIB")
+            bibs.btnDrawFIS.PerformClick()
+            For Each button In {bibs.btnDrawConfirmed, bibs.btnSendDrawAuto, bibs.btnSendDrawSelection, bibs.btnSendDrawAvailable, bibs.btnSendScheduled}
+                button.PerformClick()
+                FisHost.Pump(Function() packets.All(Function(p) p.Acknowledged))
+            Next
+            bibs.txtMessage.Text = "Start delayed"
+            bibs.btnSendMessage.PerformClick()
+            FisHost.Pump(Function() packets.Count = 11 AndAlso packets.All(Function(p) p.Acknowledged))
+            Assert.Equal("1 - OK", packets(0).ToString())
+            Assert.Contains(host.Lines, Function(l) l.Contains("<text>Start delayed</text>"))
+            Assert.Contains(host.Lines, Function(l) l.Contains("<drawbib fiscode=""500002"">"))
+            Assert.Contains("acknowledged 00011", host.Lines)
+
+            bibs.btnFisConnOpen.PerformClick()
+            Assert.False(bibs.btnInitialDraw.Enabled)
+        End Using
+    End Sub
+
 End Class

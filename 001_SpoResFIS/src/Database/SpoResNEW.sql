@@ -17,7 +17,7 @@ INSERT INTO tabSysPara VALUES ('datDate', '2000-01-01');
 INSERT INTO tabSysPara VALUES ('dblPenAppl', '0');
 INSERT INTO tabSysPara VALUES ('intBottomBorder', '0');
 INSERT INTO tabSysPara VALUES ('intBottomLogoHeight', '0');
-INSERT INTO tabSysPara VALUES ('intFisSequence', '0');
+INSERT INTO tabSysPara VALUES ('intFisSequence', '1');
 INSERT INTO tabSysPara VALUES ('intFValue', '0');
 INSERT INTO tabSysPara VALUES ('intIntermediate', '0');
 INSERT INTO tabSysPara VALUES ('intLeftLogoWidth', '0');
