@@ -14,8 +14,8 @@ Public Class ListTests
         bibs.btnDrawFIS.PerformClick()
         Main.ShowWindow(frmMain.enumWindows.Start)
         Dim conn = clsDB.getConn(Application.StartupPath & "\SpoRes.accdb")
-        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1Sort = 1, numR1FT = 61.25, txtR1FT = '1:01.25', numT1T = 61.25, txtT1T = '1:01.25', numT1R = 1, txtR1SToD = '10:00:00.00' WHERE txtLstName = 'MEIER'")
-        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1Sort = 1, numR1FT = 62.5, txtR1FT = '1:02.50', numT1T = 62.5, txtT1T = '1:02.50', numT1R = 2, txtR1SToD = '10:01:00.00' WHERE txtLstName = 'HUBER'")
+        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1Sort = 1, numR1FT = 61.25, txtR1FT = '1:01.25', numT1T = 61.25, txtT1T = '1:01.25', numT1R = 1, numR1I1T = 30, txtR1SToD = '10:00:00.00' WHERE txtLstName = 'MEIER'")
+        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1Sort = 1, numR1FT = 62.5, txtR1FT = '1:02.50', numT1T = 62.5, txtT1T = '1:02.50', numT1R = 2, numR1I1T = 31.5, txtR1SToD = '10:01:00.00' WHERE txtLstName = 'HUBER'")
         clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1Sort = 1, numR1FT = 64.0, txtR1FT = '1:04.00', numT1T = 64.0, txtT1T = '1:04.00', numT1R = 3, txtR1SToD = '10:02:00.00' WHERE txtLstName = 'ROSSI'")
         clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'DNF1', txtStatusT = 'DNF1', numR1Sort = 2, txtR1SToD = '10:03:00.00' WHERE txtLstName = 'DUPONT'")
         conn.Close()
@@ -44,6 +44,51 @@ Public Class ListTests
         Next
         Assert.True(shown(0).IndexOf("MEIER Beat") < shown(0).IndexOf("HUBER Anton"))
         Assert.Contains("[Nations]", shown(7))
+    End Sub
+
+    <Fact>
+    Public Sub StartListsFollowTheBibsAndTheSecondRunOrder()
+        RaceWithTimes()
+        Dim list = OpenScreen(Of frmStartList)(frmMain.enumWindows.StartList)
+        Dim shown = Press(list.llpcPrintEntryList, list.btnSL1Run)
+        list.chkNoHeader.Checked = True
+        shown.AddRange(Press(list.llpcPrintEntryList, list.btnSL1Run, list.btnSL1Nation, list.btnDL))
+        Assert.StartsWith("Project: StartList-1Run.lst", shown(0))
+        Assert.StartsWith("Project: StartList-1Run-NH.lst", shown(1))
+        Assert.StartsWith("Project: DrawList-TEC.lst", shown(3))
+        For Each page In shown
+            Assert.Contains("ROSSI Carlo", page)
+        Next
+
+        AnswerDialog("OK")
+        Assert.Equal({""}, Press(list.llpcPrintEntryList, list.btnSL2Run))
+        Dim bibs = OpenScreen(Of frmBIBs)(frmMain.enumWindows.BIBs)
+        bibs.tbcBIBs.SelectedIndex = 1
+        bibs.txtCompReverse2.Text = "2"
+        bibs.txtCompLimit2.Text = "2"
+        bibs.btnPrepareRun2.PerformClick()
+        list = OpenScreen(Of frmStartList)(frmMain.enumWindows.StartList)
+        Dim second = Press(list.llpcPrintEntryList, list.btnSL2Run).Single()
+        Assert.StartsWith("Project: StartList-2Run.lst", second)
+        Assert.True(second.IndexOf("HUBER Anton") < second.IndexOf("MEIER Beat"))
+        Assert.DoesNotContain("ROSSI Carlo", second)
+    End Sub
+
+    <Fact>
+    Public Sub ResultListsAndTheSecondAnalysis()
+        RaceWithTimes()
+        Dim list = OpenScreen(Of frmResultList)(frmMain.enumWindows.ResultList)
+        Settings.intIntermediate = 1
+        Dim shown = Press(list.llpcPrintResultList, list.btnRL1Run, list.btnRLOfficial, list.btnRLAnalysis2)
+        Assert.True(shown(0).IndexOf("MEIER Beat") < shown(0).IndexOf("HUBER Anton"))
+        Assert.Contains("DUPONT Denis", shown(1))
+        Assert.Contains("ROSSI Carlo", shown(2))
+        Dim sections = Query("SELECT * FROM tabCom WHERE numR1FPT IS NOT NULL ORDER BY numR1FPR")
+        Assert.Equal({"HUBER", "MEIER"}, sections.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("txtLstName"))).ToArray())
+        Assert.Equal(31.0, sections.Rows(0)("numR1FPT"))
+        Assert.Equal(31.25, sections.Rows(1)("numR1FPT"))
+        AnswerDialog("OK")
+        Assert.Equal({""}, Press(list.llpcPrintResultList, list.btnRL2Run))
     End Sub
 
 End Class
