@@ -781,7 +781,7 @@ Public Class frmExport
                 .WriteElementString("Totaltime", IIf(myRDCom("txtT" & intRun & "T") Is DBNull.Value, "", myRDCom("txtT" & intRun & "T")))
                 ' The Replace runs on the result of IIf, so an empty race-point value stays "". A
                 ' value such as 3,456 becomes "3.46".
-                .WriteElementString("Racepoints", IIf(myRDCom("numPtsRace") Is DBNull.Value, "", Format(myRDCom("numPtsRace"), "0.00")).Replace(",", "."))
+                .WriteElementString("Racepoints", If(myRDCom("numPtsRace") Is DBNull.Value, "", Format(myRDCom("numPtsRace"), "0.00")).Replace(",", "."))
                 .WriteEndElement() 'AL_result
                 .WriteEndElement() 'AL_ranked
             Loop
@@ -1269,7 +1269,7 @@ Public Class frmExport
                 .WriteElementString("Timerun1", IIf(myRDCom("txtR1FT") Is DBNull.Value, "", myRDCom("txtR1FT")))
                 .WriteElementString("Timerun2", IIf(myRDCom("txtR2FT") Is DBNull.Value, "", myRDCom("txtR2FT")))
                 .WriteElementString("Totaltime", IIf(myRDCom("txtT" & intRun & "T") Is DBNull.Value, "", myRDCom("txtT" & intRun & "T")))
-                .WriteElementString("Racepoints", IIf(myRDCom("numPtsRace") Is DBNull.Value, "", Format(myRDCom("numPtsRace"), "0.00")).Replace(",", "."))
+                .WriteElementString("Racepoints", If(myRDCom("numPtsRace") Is DBNull.Value, "", Format(myRDCom("numPtsRace"), "0.00")).Replace(",", "."))
                 .WriteEndElement() 'AL_result
                 .WriteEndElement() 'AL_ranked
             Loop

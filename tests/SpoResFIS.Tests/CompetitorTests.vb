@@ -37,7 +37,7 @@ Public Class CompetitorTests
     Public Sub PointsListImportListsTheRaceGenderAndImportsSelectedRows()
         Dim comp = ImportPointsList()
         Dim rows = ImportRows(comp)
-        Assert.Equal({"HUBER", "MEIER", "ROSSI", "DUPONT"}, rows.Select(Function(r) CStr(r.Cells("Last-Name").Value)).ToArray())
+        Assert.Equal({"HUBER", "MEIER", "ROSSI", "DUPONT", "KOVAC", "NILSEN", "SMITH"}, rows.Select(Function(r) CStr(r.Cells("Last-Name").Value)).ToArray())
         Assert.Equal(12.5, rows(0).Cells("Points").Value)
         Assert.Equal(9999.99, rows(3).Cells("Points").Value)
         Assert.Equal(1010.0, Settings.dblFValue)
