@@ -374,7 +374,7 @@ Public Class frmMain
                     ' The comparison is case-sensitive. Any value other than exactly vbCr or
                     ' vbcrLf leaves NewLine unchanged; a new SerialPort starts with a line feed.
                     spPort1.NewLine = vbCr
-                ElseIf My.Settings.strNewLine1 = "vbcrLf" Then
+                ElseIf My.Settings.strNewLine1 = "vbCrLf" Then
                     spPort1.NewLine = vbCrLf
                 End If
                 ' An unrecognised setting falls through and keeps the port's current Handshake;
@@ -420,7 +420,7 @@ Public Class frmMain
                 'Define newline-character for StreamReader
                 If My.Settings.strNewLine2 = "vbCr" Then
                     spPort2.NewLine = vbCr
-                ElseIf My.Settings.strNewLine2 = "vbcrLf" Then
+                ElseIf My.Settings.strNewLine2 = "vbCrLf" Then
                     spPort2.NewLine = vbCrLf
                 End If
                 Select Case My.Settings.strHandshake2

@@ -268,7 +268,7 @@ Public Class frmProgSet
                 ' NewLine affects only ReadLine and WriteLine, not the raw stream reads used here.
                 If My.Settings.strNewLine1 = "vbCr" Then
                     spPort1.NewLine = vbCr
-                ElseIf My.Settings.strNewLine1 = "vbcrLf" Then
+                ElseIf My.Settings.strNewLine1 = "vbCrLf" Then
                     spPort1.NewLine = vbCrLf
                 End If
 
@@ -341,7 +341,7 @@ Public Class frmProgSet
 
                 If My.Settings.strNewLine2 = "vbCr" Then
                     spPort2.NewLine = vbCr
-                ElseIf My.Settings.strNewLine2 = "vbcrLf" Then
+                ElseIf My.Settings.strNewLine2 = "vbCrLf" Then
                     spPort2.NewLine = vbCrLf
                 End If
 

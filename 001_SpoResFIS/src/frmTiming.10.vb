@@ -406,11 +406,11 @@ Partial Public Class frmTiming
             Else
                 spPort.PortName = My.Settings("strCom" & sPortName)
                 spPort.BaudRate = My.Settings("strBaudRate" & sPortName)
-                ' Only the exact strings "vbCr" and "vbcrLf" change NewLine. Any other value
+                ' Only the exact strings "vbCr" and "vbCrLf" change NewLine. Any other value
                 ' leaves the port's previous NewLine.
                 If My.Settings("strNewLine" & sPortName) = "vbCr" Then
                     spPort.NewLine = vbCr
-                ElseIf My.Settings("strNewLine" & sPortName) = "vbcrLf" Then
+                ElseIf My.Settings("strNewLine" & sPortName) = "vbCrLf" Then
                     spPort.NewLine = vbCrLf
                 End If
                 ' An unknown handshake or parity string leaves the port's current value unchanged.
