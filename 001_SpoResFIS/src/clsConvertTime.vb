@@ -94,6 +94,10 @@ Public Class clsConvertTime
     Dim sSecZahl As String         ' ""                               Sekunden ""
 
 
+    ' The time is rounded to the clock precision first, so that a fraction rounding up to a whole
+    ' second carries into the seconds (2.999999 at precision 100 gives "3.00").
+    If iClockPrecision > 1 Then dTime = Int(dTime * iClockPrecision + 0.5) / iClockPrecision
+
     ' Str puts a leading space before positive numbers, so Trim is needed before the length
     ' checks. Hours are padded to at least two digits.
     sHoureZahl = Trim(Str(Fix(dTime / 3600)))        'Anzahl der Stunden bestimmen

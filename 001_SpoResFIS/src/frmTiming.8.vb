@@ -346,8 +346,8 @@ Partial Public Class frmTiming
                         Exit Sub
                     End If
                     ' Manual timing has no port-mapping check and no elimination check, and it
-                    ' writes to the fixed column txtR1FT.
-                    CalcTiming(ODR, "txtR1FT", CInt(strBIB), strChannel, False)
+                    ' writes to the finish time of the current run.
+                    CalcTiming(ODR, "txtR" & iRuns & "FT", CInt(strBIB), strChannel, False)
                     If Me.InvokeRequired Then
                         Me.Invoke(New MethodInvoker(Sub() SaveTiming()))
                     Else

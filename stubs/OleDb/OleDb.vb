@@ -80,7 +80,8 @@ Namespace Global.System.Data.OleDb
 
         Public Overrides Sub Open()
             Dim builder As New OleDbConnectionStringBuilder With {.ConnectionString = strConnection}
-            Dim file As String = builder.DataSource
+            ' |DataDirectory| stands for the application's folder, as in ADO.NET.
+            Dim file As String = builder.DataSource.Replace("|DataDirectory|", If(TryCast(AppDomain.CurrentDomain.GetData("DataDirectory"), String), AppDomain.CurrentDomain.BaseDirectory))
             Dim props As String = If(builder.ContainsKey("Extended Properties"), CStr(builder("Extended Properties")), "")
             Dim isText As Boolean = props.StartsWith("text", StringComparison.OrdinalIgnoreCase)
             If Not If(isText, Directory.Exists(file), IO.File.Exists(file)) Then Throw New OleDbException("Could not find file '" & file & "'.")
