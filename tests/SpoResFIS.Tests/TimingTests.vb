@@ -46,4 +46,136 @@ Public Class TimingTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub UsbTimerAndManualTimesInTheSecondRun()
+        Dim usb = Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("TIMY_USB", usb)
+        Dim timing = TimingScreen()
+        DoubleClick(timing.lblUSB)
+        File.AppendAllText(usb, " 0003 C0  10:00:00.00" & vbLf & " 0004 C0  10:01:00.00" & vbLf & " 0004 RT  00:00:07.29" & vbLf & " 0003 RT  00:00:10.29" & vbLf)
+        FisHost.Pump(Function() Query("SELECT * FROM tabCom WHERE numR1FT IS NOT NULL").Rows.Count = 2)
+        ' 10.29 - 7.29 is 2.9999999 in floating point: the difference shows as 3.00.
+        Assert.Equal("3.00", Column("txtT1D", "SELECT * FROM tabCom")("ROSSI"))
+        DoubleClick(timing.lblUSB)
+        Environment.SetEnvironmentVariable("TIMY_USB", Nothing)
+
+        Dim conn = clsDB.getConn(Application.StartupPath & "\SpoRes.accdb")
+        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', numT1R = 1, numR2N = 1, txtStatus2 = 'PRE2', txtStatusT = 'PRE2' WHERE txtLstName = 'ROSSI'")
+        conn.Close()
+        Settings.blnPreRun2 = True
+        timing = OpenScreen(Of frmTiming)(frmMain.enumWindows.Timing)
+        timing.mnuRun2.PerformClick()
+        timing = CType(Main.MdiChildren.Single(), frmTiming)
+        Assert.Equal(2, Settings.intRun)
+        Dim process = GetType(frmTiming).GetMethod("ProcessPort", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        process.Invoke(timing, {" 0003 C0  10:30:00.00", "1"})
+        process.Invoke(timing, {" 0003 MT  00:01:01.25", "1"})
+        FisHost.Pump(Function() Column("txtR2FT", "SELECT * FROM tabCom")("ROSSI") IsNot DBNull.Value)
+        Assert.Equal("1:01.25", Column("txtR2FT", "SELECT * FROM tabCom")("ROSSI"))
+        Assert.Equal("10.29", Column("txtR1FT", "SELECT * FROM tabCom")("ROSSI"))
+        Settings.blnPreRun2 = False
+        Settings.intRun = 1
+    End Sub
+
+    <Fact>
+    Public Sub StatusMenuAndGeneralMenuChangeTheStatus()
+        Dim timing = TimingScreen()
+        Dim grid = timing.dgvStartlist
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = "4")
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns("txtStatus1").Index, row.Index)})
+        timing.tsmiDNS.PerformClick()
+        timing.mnuPreStart.PerformClick()
+        timing.mnuSave.PerformClick()
+        Dim status = Column("txtStatus1", "SELECT * FROM tabCom")
+        Assert.Equal("DNS1", status("DUPONT"))
+        Assert.Equal("START1", status("ROSSI"))
+        Assert.Equal("MAN", Column("txtR1SToD", "SELECT * FROM tabCom")("ROSSI"))
+    End Sub
+
+    <Fact>
+    Public Sub InfoSystemDisplaysGetTheStartListAndTheLiveTimes()
+        Using port1 As New SerialLine("timer2")
+            Settings.strCom1 = port1.PortName
+            Dim timing = TimingScreen()
+            timing.mnuConnectionOpen.PerformClick()
+            Using display As New Net.Sockets.TcpClient("127.0.0.1", 9000)
+                display.ReceiveTimeout = 5000
+                Dim reader As New StreamReader(display.GetStream())
+                Dim writer As New StreamWriter(display.GetStream()) With {.AutoFlush = True}
+                writer.WriteLine("Display1")
+                Dim lines As New List(Of String)
+                Dim readTask = Threading.Tasks.Task.Run(Sub()
+                                                  Do
+                                                      Dim l = reader.ReadLine()
+                                                      SyncLock lines
+                                                          lines.Add(l)
+                                                      End SyncLock
+                                                      If l Is Nothing OrElse l.StartsWith("\RT") Then Exit Do
+                                                  Loop
+                                              End Sub)
+                FisHost.Pump(Function() lines.Contains("\CompEnd"))
+                Assert.StartsWith("\Ini;", lines(0))
+                Assert.Equal(4, lines.Where(Function(l) l.StartsWith("\Comp;")).Count())
+                DoubleClick(timing.lblPort1)
+                port1.Send(" 0003 C0  10:15:30.12")
+                port1.Send(" 0003 RT  00:01:05.33")
+                FisHost.Pump(Function() readTask.IsCompleted)
+                Assert.Contains("\Start;3", lines)
+                Assert.StartsWith("\RT;3", lines.Last())
+                DoubleClick(timing.lblPort1)
+            End Using
+            timing.mnuConnectionClose.PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ScoreboardShowsTopCurrentAndErases()
+        Using board As New SerialLine("board2")
+            Settings.strComSB = board.PortName
+            Settings.strBaudRateSB = "2400"
+            Dim timing = TimingScreen()
+            Dim conn = clsDB.getConn(Application.StartupPath & "\SpoRes.accdb")
+            clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1FT = 61.25, txtR1FT = '1:01.25', numT1T = 61.25, txtT1T = '1:01.25', numT1R = 1 WHERE txtLstName = 'ROSSI'")
+            conn.Close()
+            timing = OpenScreen(Of frmTiming)(frmMain.enumWindows.Timing)
+            DoubleClick(timing.lblPortSB)
+            Assert.True(Main.spSB.IsOpen)
+            timing.mnuSBTop.PerformClick()
+            Dim top = board.Received(21)
+            Assert.StartsWith("A", top)
+            timing.mnuSBErase.PerformClick()
+            DoubleClick(timing.lblPortSB)
+            Assert.False(Main.spSB.IsOpen)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FisLiveTimingPacketsAreListedWithTheirAcknowledgement()
+        Dim timing = TimingScreen()
+        Settings.strCompCodex = "1234"
+        Dim conn = clsDB.getConn(Application.StartupPath & "\SpoRes.accdb")
+        clsDB.DoSQL(conn, "UPDATE tabRac SET txtCodex = '1234', txtWeather = 'sun', txtSnow = 'hrd'")
+        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1FT = 61.25, txtR1FT = '1:01.25', numT1T = 61.25, txtT1T = '1:01.25', numT1R = 1 WHERE txtLstName = 'ROSSI'")
+        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'DNF1', txtStatusT = 'DNF1' WHERE txtLstName = 'DUPONT'")
+        conn.Close()
+        timing = OpenScreen(Of frmTiming)(frmMain.enumWindows.Timing)
+        Using host As New FisHost()
+            timing.btnFisConnOpen.PerformClick()
+            FisHost.Pump(Function() timing.btnFisConnOpen.Text = "close connection")
+            AnswerDialog("OK")
+            timing.btnRunInitial.PerformClick()
+            FisHost.Pump(Function() timing.lblFisPackets.Items.Count > 0)
+            For Each button In {timing.btnRunClear, timing.btnSendWeather, timing.btnSendResult, timing.btnSendDns, timing.btnSendDnf, timing.btnSendDsq}
+                button.PerformClick()
+            Next
+            timing.txtFisMessage.Text = "Course hold"
+            timing.btnSendFisMessage.PerformClick()
+            FisHost.Pump(Function() host.Lines.Any(Function(l) l.Contains("Course hold")))
+            FisHost.Pump(Function() timing.lblFisPackets.Items.Cast(Of Object).All(Function(p) p.ToString().EndsWith(" - OK")))
+            Assert.Contains(host.Lines, Function(l) l.Contains("<dnf"))
+            timing.btnFisConnOpen.PerformClick()
+            FisHost.Pump(Function() timing.btnFisConnOpen.Text = "open connection")
+        End Using
+    End Sub
+
 End Class
