@@ -14,7 +14,10 @@ Friend NotInheritable Class SerialLine
 
     Friend Sub New(ByVal name As String)
         PortName = "/tmp/spores-" & name
-        socat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & PortName & " pty,raw,echo=0,link=" & PortName & "dev") With {.UseShellExecute = False})
+        ' Links left by an earlier run that was stopped point nowhere.
+        File.Delete(PortName)
+        File.Delete(PortName & "dev")
+        socat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & PortName & " pty,raw,echo=0,link=" & PortName & "dev") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
         FisHost.Pump(Function() File.Exists(PortName & "dev") AndAlso File.Exists(PortName))
         device = New FileStream(PortName & "dev", FileMode.Open, FileAccess.ReadWrite)
     End Sub

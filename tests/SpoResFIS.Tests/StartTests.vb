@@ -2,6 +2,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub MainWindowShowsStartScreenAndRunsClock()
+        SpoResFIS.My.MyProject.Forms.frmMain.Close()
         Dim main = SpoResFIS.My.MyProject.Forms.frmMain
         main.Show()
         Application.DoEvents()
