@@ -47,6 +47,27 @@ Public Class TimingTests
     End Sub
 
     <Fact>
+    Public Sub IntermediateOnPort2()
+        Using port2 As New SerialLine("timer3")
+            Settings.strCom2 = port2.PortName
+            Settings.strT2C2 = "I1"
+            Dim timing = TimingScreen()
+            timing.mnuInt1.PerformClick()
+            timing = CType(Main.MdiChildren.Single(), frmTiming)
+            Assert.Equal(1, Settings.intIntermediate)
+            DoubleClick(timing.lblPort2)
+            Assert.Equal("Port 2 opened!", Main.lblStatusInfo.Text)
+            port2.Send(" 0003 c2  00:00:31.20")
+            Dim com = CType(GetType(frmTiming).GetField("ds", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(timing), DataSet).Tables("tabCom")
+            FisHost.Pump(Function() com.Select("numBIB = 3")(0)("txtR1I1T") & "" = "31.20")
+            Assert.Equal(31.2, CDbl(com.Select("numBIB = 3")(0)("numR1I1T")), 2)
+            DoubleClick(timing.lblPort2)
+            timing.mnuIntNO.PerformClick()
+            Settings.strT2C2 = ""
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub UsbTimerAndManualTimesInTheSecondRun()
         Dim usb = Path.GetTempFileName()
         Environment.SetEnvironmentVariable("TIMY_USB", usb)
