@@ -43,6 +43,8 @@ Public Class valdaLio
         AddHandler client.Disconnected, New valdaLioClient.DisconnectedEventHandler(AddressOf OnClientDisconnected)
         AddHandler client.ClientInfoReceived, New valdaLioClient.ClientInfoReceivedEventHandler(AddressOf OnClientInfoReceived)
         Clients.Add(client)
+        ' Reading starts once the client is attached and listed, so its name line is not missed.
+        client.StartReceiving()
       Loop
     Catch ex As Exception
     End Try
@@ -131,9 +133,12 @@ Public Class valdaLioClient
     streamReader = New StreamReader(networkStream)
     streamWriter = New StreamWriter(networkStream)
     receivingThread = New Thread(New ThreadStart(Sub() OnReceiveThread()))
-    receivingThread.Start()
     sendingThread = New Thread(New ThreadStart(Sub() OnSendThread()))
     sendingThread.Start()
+  End Sub
+
+  Public Sub StartReceiving()
+    receivingThread.Start()
   End Sub
 
   Public Sub Disconnect()
@@ -152,7 +157,8 @@ Public Class valdaLioClient
     RaiseEvent Disconnected(Me)
   End Sub
 
-  Dim sendBuffer As New Queue(Of String)()
+  ' Filled by the server's threads and emptied by the sending thread, so it must be thread-safe.
+  Dim sendBuffer As New System.Collections.Concurrent.ConcurrentQueue(Of String)()
 
   Public Sub SendCommand(ByVal command As String)
     sendBuffer.Enqueue(command)
@@ -169,8 +175,8 @@ Public Class valdaLioClient
 
   Private Sub OnSendThread()
     Do
-      If sendBuffer.Any() Then
-        Dim sMsg As String = sendBuffer.Dequeue
+      Dim sMsg As String = Nothing
+      If sendBuffer.TryDequeue(sMsg) Then
         Me.SendCommandTask(sMsg)
         Program.WriteLog("Tcp Send" & vbTab & sMsg)
       End If

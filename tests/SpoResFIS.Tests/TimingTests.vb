@@ -145,6 +145,7 @@ Public Class TimingTests
                 Assert.StartsWith("\RT;3", lines.Last())
                 DoubleClick(timing.lblPort1)
             End Using
+            FisHost.Pump(Function() timing.mnuInfoSystem.Text = "Info System (0)")
             timing.mnuConnectionClose.PerformClick()
         End Using
     End Sub
