@@ -87,12 +87,10 @@ Public Class BibTests
     <Fact>
     Public Sub SecondRunOrderReversesTheBestAndLeavesOutTheRest()
         Dim bibs = RaceWithCompetitors()
-        Dim conn = clsDB.getConn(Application.StartupPath & "\SpoRes.accdb")
-        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', numT1R = 1, numBIB = 2 WHERE txtLstName = 'MEIER'")
-        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', numT1R = 2, numBIB = 1 WHERE txtLstName = 'HUBER'")
-        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', numT1R = 3, numBIB = 3 WHERE txtLstName = 'ROSSI'")
-        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'DNF1', numBIB = 4 WHERE txtLstName = 'DUPONT'")
-        conn.Close()
+        Execute("UPDATE tabCom SET txtStatus1 = 'OK1', numT1R = 1, numBIB = 2 WHERE txtLstName = 'MEIER'",
+                "UPDATE tabCom SET txtStatus1 = 'OK1', numT1R = 2, numBIB = 1 WHERE txtLstName = 'HUBER'",
+                "UPDATE tabCom SET txtStatus1 = 'OK1', numT1R = 3, numBIB = 3 WHERE txtLstName = 'ROSSI'",
+                "UPDATE tabCom SET txtStatus1 = 'DNF1', numBIB = 4 WHERE txtLstName = 'DUPONT'")
         bibs = OpenScreen(Of frmBIBs)(frmMain.enumWindows.BIBs)
         bibs.tbcBIBs.SelectedIndex = 1
         bibs.txtCompReverse2.Text = "2"
@@ -123,7 +121,7 @@ Public Class BibTests
             bibs.btnFisConnOpen.PerformClick()
             FisHost.Pump(Function() bibs.btnInitialDraw.Enabled)
             Assert.Equal("close connection", bibs.btnFisConnOpen.Text)
-            Dim packets = CType(GetType(frmBIBs).GetField("fisPackets", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(bibs), List(Of FisPacket))
+            Dim packets = Field(Of List(Of FisPacket))(bibs, "fisPackets")
 
             AnswerDialog("OK")
             bibs.btnInitialDraw.PerformClick()

@@ -21,16 +21,16 @@ Public Class CalculationTests
         bibs.btnPrepareFIS.PerformClick()
         bibs.btnDrawFIS.PerformClick()
         Main.ShowWindow(frmMain.enumWindows.Start)
-        Dim conn = clsDB.getConn(Application.StartupPath & "\SpoRes.accdb")
+        Dim times As New List(Of String)
         For i = 0 To Men.Length - 1
             Dim t1 = 60 + i, t2 = 59 + i
-            clsDB.DoSQL(conn, String.Format(Globalization.CultureInfo.InvariantCulture,
+            times.Add(String.Format(Globalization.CultureInfo.InvariantCulture,
                 "UPDATE tabCom SET txtStatus1 = 'OK1', txtStatus2 = 'OK2', txtStatusT = 'OK2', numR1FT = {0}, txtR1FT = '1:{1:00}.00', numR2FT = {2}, txtR2FT = '0:{3:00}.00', " &
                 "numT1T = {0}, txtT1T = '1:{1:00}.00', numT1R = {4}, numT2T = {5}, txtT2T = '{6}:{9:00}.00', numT2R = {4}, numR1Sort = 1, numR2Sort = 1, numR2N = {7}, txtR1SToD = '10:00:00.00' WHERE txtLstName = '{8}'",
                 t1, t1 - 60, t2, t2, i + 1, t1 + t2, (t1 + t2) \ 60, Men.Length - i, Men(i), (t1 + t2) Mod 60))
         Next
-        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'DNF1', txtStatus2 = 'DNF1', txtStatusT = 'DNF1', txtR1SToD = '10:09:00.00' WHERE txtLstName = 'DUPONT'")
-        conn.Close()
+        times.Add("UPDATE tabCom SET txtStatus1 = 'DNF1', txtStatus2 = 'DNF1', txtStatusT = 'DNF1', txtR1SToD = '10:09:00.00' WHERE txtLstName = 'DUPONT'")
+        Execute(times.ToArray())
         Settings.blnRun2 = True
     End Sub
 

@@ -99,8 +99,7 @@ Public Class CompetitorTests
         comp.mnuEdit.PerformClick()
         comp.dgvComp.ClearSelection()
         comp.dgvComp.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("txtCode").Value & "" = "500004").Selected = True
-        Dim onKeyDown = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        onKeyDown.Invoke(comp.dgvComp, {New KeyEventArgs(Keys.Delete)})
+        CallHidden(GetType(Control), comp.dgvComp, "OnKeyDown", New KeyEventArgs(Keys.Delete))
         Assert.EndsWith("Dataset(s) deleted", Main.lblStatusInfo.Text)
 
         Main.ShowWindow(frmMain.enumWindows.Start)

@@ -23,7 +23,19 @@ Friend Module Dialogs
 
     ''' <summary>A control that the form's designer declares Private, by its name.</summary>
     Friend Function Control(Of T)(ByVal form As Form, ByVal name As String) As T
-        Return CType(form.GetType().GetField("_" & name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form), T)
+        Return Field(Of T)(form, "_" & name)
+    End Function
+
+    Private Const Hidden As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+
+    ''' <summary>A non-public field of the object, by its name.</summary>
+    Friend Function Field(Of T)(ByVal target As Object, ByVal name As String) As T
+        Return CType(target.GetType().GetField(name, Hidden).GetValue(target), T)
+    End Function
+
+    ''' <summary>Calls a non-public method, for example the OnLeave that a user's action raises.</summary>
+    Friend Function CallHidden(ByVal declaring As Type, ByVal target As Object, ByVal name As String, ParamArray args As Object()) As Object
+        Return declaring.GetMethod(name, Hidden).Invoke(target, args)
     End Function
 
     Private Iterator Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)

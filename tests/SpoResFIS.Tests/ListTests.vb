@@ -13,12 +13,10 @@ Public Class ListTests
         bibs.btnPrepareFIS.PerformClick()
         bibs.btnDrawFIS.PerformClick()
         Main.ShowWindow(frmMain.enumWindows.Start)
-        Dim conn = clsDB.getConn(Application.StartupPath & "\SpoRes.accdb")
-        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1Sort = 1, numR1FT = 61.25, txtR1FT = '1:01.25', numT1T = 61.25, txtT1T = '1:01.25', numT1R = 1, numR1I1T = 30, txtR1SToD = '10:00:00.00' WHERE txtLstName = 'MEIER'")
-        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1Sort = 1, numR1FT = 62.5, txtR1FT = '1:02.50', numT1T = 62.5, txtT1T = '1:02.50', numT1R = 2, numR1I1T = 31.5, txtR1SToD = '10:01:00.00' WHERE txtLstName = 'HUBER'")
-        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1Sort = 1, numR1FT = 64.0, txtR1FT = '1:04.00', numT1T = 64.0, txtT1T = '1:04.00', numT1R = 3, txtR1SToD = '10:02:00.00' WHERE txtLstName = 'ROSSI'")
-        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'DNF1', txtStatusT = 'DNF1', numR1Sort = 2, txtR1SToD = '10:03:00.00' WHERE txtLstName = 'DUPONT'")
-        conn.Close()
+        Execute("UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1Sort = 1, numR1FT = 61.25, txtR1FT = '1:01.25', numT1T = 61.25, txtT1T = '1:01.25', numT1R = 1, numR1I1T = 30, txtR1SToD = '10:00:00.00' WHERE txtLstName = 'MEIER'",
+                "UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1Sort = 1, numR1FT = 62.5, txtR1FT = '1:02.50', numT1T = 62.5, txtT1T = '1:02.50', numT1R = 2, numR1I1T = 31.5, txtR1SToD = '10:01:00.00' WHERE txtLstName = 'HUBER'",
+                "UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1Sort = 1, numR1FT = 64.0, txtR1FT = '1:04.00', numT1T = 64.0, txtT1T = '1:04.00', numT1R = 3, txtR1SToD = '10:02:00.00' WHERE txtLstName = 'ROSSI'",
+                "UPDATE tabCom SET txtStatus1 = 'DNF1', txtStatusT = 'DNF1', numR1Sort = 2, txtR1SToD = '10:03:00.00' WHERE txtLstName = 'DUPONT'")
     End Sub
 
     ''' <summary>Presses each button and returns what the preview shows after it.</summary>

@@ -6,7 +6,7 @@ Public Class ProgSetTests
 
     ''' <summary>The user leaves the control, which raises its Leave event.</summary>
     Friend Shared Sub LeaveControl(ByVal c As Control)
-        GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        CallHidden(GetType(Control), c, "OnLeave", EventArgs.Empty)
     End Sub
 
     <Fact>
@@ -83,7 +83,7 @@ Public Class ProgSetTests
         End Using
         Dim prog = OpenScreen(Of frmProgSet)(frmMain.enumWindows.ProgSet)
         For Each pic In {"picTopLogo", "picBottomLogo"}
-            GetType(frmProgSet).GetMethod(pic & "_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(prog, {prog, EventArgs.Empty})
+            CallHidden(GetType(frmProgSet), prog, pic & "_Click", prog, EventArgs.Empty)
             AnswerDialog("Open", logo)
             Control(Of Object)(prog, "tsmiLoadPicture").PerformClick()
         Next

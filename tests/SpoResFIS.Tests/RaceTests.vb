@@ -26,6 +26,15 @@ Public Class RaceTests
         Return start
     End Function
 
+    ''' <summary>Sets up the data a test needs, through the program's own clsDB.DoSQL.</summary>
+    Friend Shared Sub Execute(ParamArray sql As String())
+        Dim conn = clsDB.getConn(Application.StartupPath & "\SpoRes.accdb")
+        For Each statement In sql
+            clsDB.DoSQL(conn, statement)
+        Next
+        conn.Close()
+    End Sub
+
     Friend Shared Function Query(ByVal sql As String) As DataTable
         Dim conn = clsDB.getConn(Application.StartupPath & "\SpoRes.accdb")
         Dim dt = clsDB.getDatas(sql, conn)
@@ -71,9 +80,7 @@ Public Class RaceTests
     <Fact>
     Public Sub ExtractRun2AndChangeDisciplineRewriteTheCompetitors()
         CreateRace()
-        Dim conn = clsDB.getConn(Application.StartupPath & "\SpoRes.accdb")
-        clsDB.DoSQL(conn, "INSERT INTO tabCom (txtCode, txtLstName, numBIB, numR1FT, txtR1FT, txtStatus1, numR2FT, txtR2FT, txtStatus2, numPtsAct) VALUES ('1', 'ONE', 1, 60.5, '1:00.50', 'OK1', 61.25, '1:01.25', 'OK2', 12.5)")
-        conn.Close()
+        Execute("INSERT INTO tabCom (txtCode, txtLstName, numBIB, numR1FT, txtR1FT, txtStatus1, numR2FT, txtR2FT, txtStatus2, numPtsAct) VALUES ('1', 'ONE', 1, 60.5, '1:00.50', 'OK1', 61.25, '1:01.25', 'OK2', 12.5)")
         Dim info = OpenScreen(Of frmRacInf)(frmMain.enumWindows.RacInf)
         Assert.True(info.btnExtractRun2.Visible)
         AnswerDialog("Yes")

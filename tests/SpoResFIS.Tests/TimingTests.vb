@@ -16,7 +16,7 @@ Public Class TimingTests
     End Function
 
     Friend Shared Sub DoubleClick(ByVal c As Control)
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        CallHidden(GetType(Control), c, "OnDoubleClick", EventArgs.Empty)
     End Sub
 
     Friend Shared Function Bib(ByVal name As String) As String
@@ -58,7 +58,7 @@ Public Class TimingTests
             DoubleClick(timing.lblPort2)
             Assert.Equal("Port 2 opened!", Main.lblStatusInfo.Text)
             port2.Send(" 0003 c2  00:00:31.20")
-            Dim com = CType(GetType(frmTiming).GetField("ds", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(timing), DataSet).Tables("tabCom")
+            Dim com = Field(Of DataSet)(timing, "ds").Tables("tabCom")
             FisHost.Pump(Function() com.Select("numBIB = 3")(0)("txtR1I1T") & "" = "31.20")
             Assert.Equal(31.2, CDbl(com.Select("numBIB = 3")(0)("numR1I1T")), 2)
             DoubleClick(timing.lblPort2)
@@ -80,17 +80,14 @@ Public Class TimingTests
         DoubleClick(timing.lblUSB)
         Environment.SetEnvironmentVariable("TIMY_USB", Nothing)
 
-        Dim conn = clsDB.getConn(Application.StartupPath & "\SpoRes.accdb")
-        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', numT1R = 1, numR2N = 1, txtStatus2 = 'PRE2', txtStatusT = 'PRE2' WHERE txtLstName = 'ROSSI'")
-        conn.Close()
+        Execute("UPDATE tabCom SET txtStatus1 = 'OK1', numT1R = 1, numR2N = 1, txtStatus2 = 'PRE2', txtStatusT = 'PRE2' WHERE txtLstName = 'ROSSI'")
         Settings.blnPreRun2 = True
         timing = OpenScreen(Of frmTiming)(frmMain.enumWindows.Timing)
         timing.mnuRun2.PerformClick()
         timing = CType(Main.MdiChildren.Single(), frmTiming)
         Assert.Equal(2, Settings.intRun)
-        Dim process = GetType(frmTiming).GetMethod("ProcessPort", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        process.Invoke(timing, {" 0003 C0  10:30:00.00", "1"})
-        process.Invoke(timing, {" 0003 MT  00:01:01.25", "1"})
+        CallHidden(GetType(frmTiming), timing, "ProcessPort", " 0003 C0  10:30:00.00", "1")
+        CallHidden(GetType(frmTiming), timing, "ProcessPort", " 0003 MT  00:01:01.25", "1")
         FisHost.Pump(Function() Column("txtR2FT", "SELECT * FROM tabCom")("ROSSI") IsNot DBNull.Value)
         Assert.Equal("1:01.25", Column("txtR2FT", "SELECT * FROM tabCom")("ROSSI"))
         Assert.Equal("10.29", Column("txtR1FT", "SELECT * FROM tabCom")("ROSSI"))
@@ -103,7 +100,7 @@ Public Class TimingTests
         Dim timing = TimingScreen()
         Dim grid = timing.dgvStartlist
         Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = "4")
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns("txtStatus1").Index, row.Index)})
+        CallHidden(GetType(DataGridView), grid, "OnCellDoubleClick", New DataGridViewCellEventArgs(grid.Columns("txtStatus1").Index, row.Index))
         timing.tsmiDNS.PerformClick()
         timing.mnuPreStart.PerformClick()
         timing.mnuSave.PerformClick()
@@ -156,9 +153,7 @@ Public Class TimingTests
             Settings.strComSB = board.PortName
             Settings.strBaudRateSB = "2400"
             Dim timing = TimingScreen()
-            Dim conn = clsDB.getConn(Application.StartupPath & "\SpoRes.accdb")
-            clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1FT = 61.25, txtR1FT = '1:01.25', numT1T = 61.25, txtT1T = '1:01.25', numT1R = 1 WHERE txtLstName = 'ROSSI'")
-            conn.Close()
+            Execute("UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1FT = 61.25, txtR1FT = '1:01.25', numT1T = 61.25, txtT1T = '1:01.25', numT1R = 1 WHERE txtLstName = 'ROSSI'")
             timing = OpenScreen(Of frmTiming)(frmMain.enumWindows.Timing)
             DoubleClick(timing.lblPortSB)
             Assert.True(Main.spSB.IsOpen)
@@ -175,11 +170,9 @@ Public Class TimingTests
     Public Sub FisLiveTimingPacketsAreListedWithTheirAcknowledgement()
         Dim timing = TimingScreen()
         Settings.strCompCodex = "1234"
-        Dim conn = clsDB.getConn(Application.StartupPath & "\SpoRes.accdb")
-        clsDB.DoSQL(conn, "UPDATE tabRac SET txtCodex = '1234', txtWeather = 'sun', txtSnow = 'hrd'")
-        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1FT = 61.25, txtR1FT = '1:01.25', numT1T = 61.25, txtT1T = '1:01.25', numT1R = 1 WHERE txtLstName = 'ROSSI'")
-        clsDB.DoSQL(conn, "UPDATE tabCom SET txtStatus1 = 'DNF1', txtStatusT = 'DNF1' WHERE txtLstName = 'DUPONT'")
-        conn.Close()
+        Execute("UPDATE tabRac SET txtCodex = '1234', txtWeather = 'sun', txtSnow = 'hrd'",
+                "UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1FT = 61.25, txtR1FT = '1:01.25', numT1T = 61.25, txtT1T = '1:01.25', numT1R = 1 WHERE txtLstName = 'ROSSI'",
+                "UPDATE tabCom SET txtStatus1 = 'DNF1', txtStatusT = 'DNF1' WHERE txtLstName = 'DUPONT'")
         timing = OpenScreen(Of frmTiming)(frmMain.enumWindows.Timing)
         Using host As New FisHost()
             timing.btnFisConnOpen.PerformClick()
