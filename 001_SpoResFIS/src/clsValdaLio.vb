@@ -132,8 +132,9 @@ Public Class valdaLioClient
     networkStream = tcpClient.GetStream()
     streamReader = New StreamReader(networkStream)
     streamWriter = New StreamWriter(networkStream)
-    receivingThread = New Thread(New ThreadStart(Sub() OnReceiveThread()))
-    sendingThread = New Thread(New ThreadStart(Sub() OnSendThread()))
+    ' Background threads: a connected display does not keep the program running once it ends.
+    receivingThread = New Thread(New ThreadStart(Sub() OnReceiveThread())) With {.IsBackground = True}
+    sendingThread = New Thread(New ThreadStart(Sub() OnSendThread())) With {.IsBackground = True}
     sendingThread.Start()
   End Sub
 

@@ -57,10 +57,6 @@ Partial Public Class frmBIBs
                 sXMLDoc = Await sr.ReadToEndAsync()
             End Using
 
-            Dim themessage() As Byte = System.Text.Encoding.UTF8.GetBytes(sXMLDoc)
-            Await fisStream.WriteAsync(themessage, 0, themessage.Length)
-            Await fisStream.FlushAsync()
-
             ' -1 stays when the sent text has no readable sequence; the packet is still recorded.
             Dim iSquence As Int32 = -1
             Try
@@ -71,11 +67,16 @@ Partial Public Class frmBIBs
             Catch
 
             End Try
-            ' The packet is recorded only after the write and flush have succeeded.
+            ' The packet is recorded before it is written, so that the host's answer, which can be
+            ' read at once, finds it.
             Dim pack As New FisPacket
             pack.SequenceNumber = iSquence
             pack.XmlText = sXMLDoc
             fisPackets.Add(pack)
+
+            Dim themessage() As Byte = System.Text.Encoding.UTF8.GetBytes(sXMLDoc)
+            Await fisStream.WriteAsync(themessage, 0, themessage.Length)
+            Await fisStream.FlushAsync()
 
         Catch ex As Exception
             StopConnection()

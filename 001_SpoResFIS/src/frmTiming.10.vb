@@ -480,6 +480,7 @@ Partial Public Class frmTiming
         spPort2.Close()
 
         timyUsb.Stop()
+        StopConnection()
 
         If My.Settings.strDeviceSB <> "Not Used" Then
             PortOpen(frmMain.spSB, "SB")

@@ -25,8 +25,6 @@ Partial Public Class frmTiming
 
 	Private Sub ClientInfoReceived(server As valdaLio, client As valdaLioClient, ByVal clientInfo As String)
 
-		Dim sText As String = ""
-
 		' The count update is marshalled to the UI thread. Its failure is ignored so the data
 		' still gets sent.
 		Try
@@ -38,12 +36,19 @@ Partial Public Class frmTiming
 		Catch ex As Exception
 		End Try
 
+		SendStartlist(Sub(sLine) server.SendCommandToOne(sLine, clientInfo))
+
+	End Sub
+
+	''' <summary>The start list as a display gets it, handed line by line to send.</summary>
+	Private Sub SendStartlist(send As Action(Of String))
+		Dim sText As String = ""
 		Dim dt = ds.Tables("tabCom")
 
 
 		' Client protocol order: one \Ini, one \Comp per competitor, then \CompEnd. Fields are
 		' ';'-separated with a trailing ';'.
-		server.SendCommandToOne("\Ini;" & My.Settings.strRaceName1 & ";" & My.Settings.intRun & ";" & My.Settings.intIntermediate & ";", clientInfo)
+		send("\Ini;" & My.Settings.strRaceName1 & ";" & My.Settings.intRun & ";" & My.Settings.intIntermediate & ";")
 		For Each row As DataRow In dt.Rows
 
 			' Run columns are built from iRuns. For example, iRuns = 2 reads numR2N, numR2I1T,
@@ -51,9 +56,9 @@ Partial Public Class frmTiming
 			sText = "\Comp;" & row("numR" & iRuns & "N").ToString & ";" & row("numBIB").ToString & ";" & row("Name").ToString & ";" & row("txtNat").ToString & ";" & row("txtClub").ToString & ";" & row("numR1FT").ToString & ";" & row("numR2FT").ToString & ";" & row("numR3FT").ToString & ";" & row("numR" & iRuns & "I1T").ToString & ";" & row("numR" & iRuns & "I2T").ToString & ";" & row("numR" & iRuns & "I3T").ToString & ";" & row("txtStatusT").ToString & ";"
 
 			Debug.Print(sText)
-			server.SendCommandToOne(sText, clientInfo)
+			send(sText)
 		Next
-		server.SendCommandToOne("\CompEnd", clientInfo)
+		send("\CompEnd")
 
 	End Sub
 
@@ -88,7 +93,7 @@ Partial Public Class frmTiming
 	End Sub
 
 	Private Sub mnuInfoSystemsSendStartlist_Click(sender As System.Object, e As System.EventArgs) Handles mnuInfoSystemsSendStartlist.Click
-
+		SendStartlist(AddressOf InfoSystemServer.SendCommandToAll)
 	End Sub
 
 	Private Sub mnuInfoSystemsSendTimes_Click(sender As System.Object, e As System.EventArgs) Handles mnuInfoSystemsSendTimes.Click
@@ -259,7 +264,8 @@ Partial Public Class frmTiming
 	Private Sub UpdateFisStatusUI()
 		Dim bConnected As Boolean = tcpFIS IsNot Nothing
 		' Invoke is always used because this is reached from pool threads. It needs the form's
-		' handle to exist.
+		' handle to exist: a closed form, whose connection closed with it, shows nothing.
+		If IsDisposed Then Exit Sub
 		Me.Invoke(Sub()
 					  If Not bConnected Then
 						  btnFisConnOpen.Text = "open connection"
@@ -344,9 +350,10 @@ Partial Public Class frmTiming
 		Return datTable
 	End Function
 	Private Async Sub RetryConnection()
-		' This blocks only the pool thread that Task.Run started, not the UI thread.
-		System.Threading.Thread.Sleep(5000)
-		Await StartConnection()
+		' Waits on the form's thread, so that the connection it makes is read there too. A form
+		' closed meanwhile connects no more.
+		Await Task.Delay(5000)
+		If Not IsDisposed Then Await StartConnection()
 	End Sub
 
 	Private Async Sub FisConnOpen()
@@ -370,7 +377,7 @@ Partial Public Class frmTiming
 			StartReading()
 		Catch ex As Exception
 			tcpFIS = Nothing
-			Task.Run(AddressOf RetryConnection)
+			RetryConnection()
 		End Try
 		' Runs after both success and failure, so the label always shows the current state.
 		UpdateFisStatusUI()

@@ -193,9 +193,8 @@ Partial Public Class frmTiming
     End Sub
 
     ''' <summary>
-    ''' Sends the file's XML to the open stream and records it as a packet. Any failure while
-    ''' reading the file, writing or flushing stops the connection, and the packet is then not
-    ''' recorded.
+    ''' Records the file's XML as a packet and sends it to the open stream. Any failure while
+    ''' reading the file, writing or flushing stops the connection.
     ''' </summary>
     Private Async Function SendToFIS(sFileToSend As String) As Task
 
@@ -206,17 +205,11 @@ Partial Public Class frmTiming
                 sXml = Await sr.ReadToEndAsync
             End Using
 
-            ' GetBytes adds no byte-order mark. The StreamReader above already dropped any
-            ' mark the file had.
-            Dim sendBuffer As Byte() = encoding.UTF8.GetBytes(sXml)
-            Await Me.fisStream.WriteAsync(sendBuffer, 0, sendBuffer.Length)
-            Await Me.fisStream.FlushAsync()
-
             ' If the XML cannot be parsed, has no sequence attribute, or its first node is not
             ' an element, the packet is still recorded, with sequence -1.
             Dim iSequence As Integer = -1
-            ' Errors in reading the sequence are swallowed here so they never close a
-            ' connection that has already sent successfully.
+            ' Errors in reading the sequence are swallowed here so they never close the
+            ' connection or keep the packet from being sent.
             Try
                 Dim doc As XDocument = XDocument.Parse(sXml)
                 iSequence = CInt(CType(doc.FirstNode, XElement).Attribute("sequence"))
@@ -228,9 +221,16 @@ Partial Public Class frmTiming
             p.SequenceNumber = iSequence
             p.XmlText = sXml
 
-            ' A packet is recorded only after the write and the flush have both succeeded.
+            ' The packet is recorded before it is written, so that the host's answer, which can
+            ' be read at once, finds it.
             Me.fisPackets.Add(p)
             Me.UpdateFisPacketStatus()
+
+            ' GetBytes adds no byte-order mark. The StreamReader above already dropped any
+            ' mark the file had.
+            Dim sendBuffer As Byte() = encoding.UTF8.GetBytes(sXml)
+            Await Me.fisStream.WriteAsync(sendBuffer, 0, sendBuffer.Length)
+            Await Me.fisStream.FlushAsync()
 
         Catch ex As Exception
             Me.StopConnection()

@@ -34,8 +34,47 @@ Partial Public Class frmTiming
             rwStatus = t.Select("CompID = " & dgvFinished.Rows(e.RowIndex).Cells(0).Value.ToString)
         End If
     End Sub
+    ' The cell of dgvCurrent or dgvFinished whose edit began last, and the value it began with.
+    Private celEditStart As DataGridViewCell
+    Private objEditStartValue As Object
+    Private Sub dgvTimes_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles dgvCurrent.CellBeginEdit, dgvFinished.CellBeginEdit
+        celEditStart = CType(sender, DataGridView).Rows(e.RowIndex).Cells(e.ColumnIndex)
+        objEditStartValue = celEditStart.Value
+    End Sub
+    ''' <summary>
+    ''' True when the current cell was edited. Mono commits the edit before CellLeave and never sets
+    ''' IsCurrentCellDirty, so a value that differs from the one the edit began with counts too.
+    ''' </summary>
+    Private Function CellEdited(dgv As DataGridView) As Boolean
+        CellEdited = dgv.IsCurrentCellDirty OrElse (dgv.CurrentCell Is celEditStart AndAlso Not Equals(objEditStartValue, celEditStart.Value))
+        If dgv.CurrentCell Is celEditStart Then celEditStart = Nothing
+    End Function
+    ''' <summary>
+    ''' Runs the booking of a typed time once Mono's grid has gone to the cell clicked: a row that
+    ''' leaves the grid before that ends the move with an error. While the booking moves rows, Mono
+    ''' rebuilds them and would begin edits on rows no longer there, so none runs until it is done.
+    ''' </summary>
+    Private Sub BookAfterMove(booking As MethodInvoker)
+        BeginInvoke(New MethodInvoker(Sub()
+                                          For Each dgv In {dgvCurrent, dgvFinished}
+                                              dgv.CancelEdit()
+                                              dgv.EditMode = DataGridViewEditMode.EditProgrammatically
+                                          Next
+                                          celEditStart = Nothing
+                                          booking()
+                                          dgvCurrent.EditMode = DataGridViewEditMode.EditOnEnter
+                                          dgvFinished.EditMode = DataGridViewEditMode.EditOnEnter
+                                      End Sub))
+    End Sub
+    ' Mono raises no CellLeave when the grid itself loses the focus; .NET does.
+    Private Sub dgvTimes_Leave(sender As Object, e As EventArgs) Handles dgvCurrent.Leave, dgvFinished.Leave
+        Dim dgv As DataGridView = CType(sender, DataGridView)
+        If dgv.CurrentCell Is Nothing Then Exit Sub
+        Dim args As New DataGridViewCellEventArgs(dgv.CurrentCell.ColumnIndex, dgv.CurrentCell.RowIndex)
+        If dgv Is dgvCurrent Then dgvCurrent_CellLeave(dgv, args) Else dgvFinished_CellLeave(dgv, args)
+    End Sub
     Private Sub dgvCurrent_CellLeave(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvCurrent.CellLeave
-        If Not dgvCurrent.IsCurrentCellDirty Then Exit Sub
+        If Not CellEdited(dgvCurrent) Then Exit Sub
         ' EndEdit commits the edited text, so the cell value read below is the new time and not
         ' the old one.
         dgvCurrent.EndEdit()
@@ -71,6 +110,7 @@ Partial Public Class frmTiming
         End If
         ' Recalculation runs whether or not the timing server is online, so local results stay
         ' current offline.
+        BookAfterMove(Sub()
         CalcTiming(drLine, strCurrCol, strBIB, NTS(strCurrTime, 100), True)
         ' SaveTiming always runs on the UI thread.
         If Me.InvokeRequired Then
@@ -80,12 +120,13 @@ Partial Public Class frmTiming
         Else
             SaveTiming()
         End If
+                      End Sub)
     End Sub
     Private Sub dgvFinished_CellLeave(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvFinished.CellLeave
-        ' Leaving this column ends here before the dirty check, so nothing is committed or saved.
+        ' Leaving this column ends here before the edit check, so nothing is committed or saved.
         If dgvFinished.CurrentCell.OwningColumn.Name = "txtStatusR" Then Exit Sub 'Event kommt bei Aufruf der Combobox... 16.11.2014
 
-        If Not dgvFinished.IsCurrentCellDirty Then Exit Sub
+        If Not CellEdited(dgvFinished) Then Exit Sub
         dgvFinished.EndEdit()
 
         If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub ' end editing on the Datagridview
@@ -114,6 +155,7 @@ Partial Public Class frmTiming
             End If
         End If
 
+        BookAfterMove(Sub()
         CalcTiming(drLine, strCurrCol, strBIB, NTS(strCurrTime, 100), True)
 
         If Me.InvokeRequired Then
@@ -123,6 +165,7 @@ Partial Public Class frmTiming
         Else
             SaveTiming()
         End If
+                      End Sub)
 
     End Sub
 

@@ -67,6 +67,32 @@ Public Class TimingTests
         End Using
     End Sub
 
+    ''' <summary>A time typed into a grid's run-time cell as a user types it; the cell is left for another row.</summary>
+    Private Shared Sub TypeTime(ByVal grid As DataGridView, ByVal bib As String, ByVal time As String)
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("numBIB").Value) = bib)
+        grid.CurrentCell = row.Cells("txtR1FT")
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = time
+        grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) r IsNot row).Cells("txtR1FT")
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub TimesTypedIntoTheCurrentAndFinishedGridsAreBooked()
+        Dim timing = TimingScreen()
+        CallHidden(GetType(frmTiming), timing, "ProcessPort", " 0003 C0  10:15:30.12", "1")
+        CallHidden(GetType(frmTiming), timing, "ProcessPort", " 0004 C0  10:16:30.00", "1")
+        TypeTime(timing.dgvCurrent, "3", "10533")
+        Assert.Equal("OK1", Column("txtStatus1", "SELECT * FROM tabCom")("ROSSI"))
+        Assert.Equal("1:05.33", Column("txtR1FT", "SELECT * FROM tabCom")("ROSSI"))
+        CallHidden(GetType(frmTiming), timing, "ProcessPort", " 0004 RT  00:01:06.00", "1")
+        TypeTime(timing.dgvFinished, "4", "10429")
+        Dim ft = Column("txtR1FT", "SELECT * FROM tabCom")
+        Assert.Equal({"1:05.33", "1:04.29"}, {ft("ROSSI"), ft("DUPONT")})
+        Dim rank = Column("numT1R", "SELECT * FROM tabCom")
+        Assert.Equal({2.0, 1.0}, {rank("ROSSI"), rank("DUPONT")})
+    End Sub
+
     <Fact>
     Public Sub UsbTimerAndManualTimesInTheSecondRun()
         Dim usb = Path.GetTempFileName()
@@ -134,6 +160,9 @@ Public Class TimingTests
                 FisHost.Pump(Function() lines.Contains("\CompEnd"))
                 Assert.StartsWith("\Ini;", lines(0))
                 Assert.Equal(4, lines.Where(Function(l) l.StartsWith("\Comp;")).Count())
+                timing.mnuInfoSystemsSendStartlist.PerformClick()
+                FisHost.Pump(Function() lines.Where(Function(l) l = "\CompEnd").Count() = 2)
+                Assert.Equal(8, lines.Where(Function(l) l.StartsWith("\Comp;")).Count())
                 DoubleClick(timing.lblPort1)
                 port1.Send(" 0003 C0  10:15:30.12")
                 port1.Send(" 0003 RT  00:01:05.33")
@@ -188,6 +217,14 @@ Public Class TimingTests
             FisHost.Pump(Function() host.Lines.Any(Function(l) l.Contains("Course hold")))
             FisHost.Pump(Function() timing.lblFisPackets.Items.Cast(Of Object).All(Function(p) p.ToString().EndsWith(" - OK")))
             Assert.Contains(host.Lines, Function(l) l.Contains("<dnf"))
+            ' Each prepared message, sent by a double click, is marked acknowledged as the host answers it at once.
+            Dim packets = Field(Of List(Of FisPacket))(timing, "fisPackets")
+            For i = 0 To timing.lsbFisMessages.Items.Count - 1
+                Dim sent = packets.Count
+                timing.lsbFisMessages.SelectedIndex = i
+                CallHidden(GetType(Control), timing.lsbFisMessages, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+                FisHost.Pump(Function() packets.Count = sent + 1 AndAlso packets.All(Function(p) p.Acknowledged))
+            Next
             timing.btnFisConnOpen.PerformClick()
             FisHost.Pump(Function() timing.btnFisConnOpen.Text = "open connection")
         End Using
