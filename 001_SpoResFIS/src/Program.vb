@@ -6,6 +6,8 @@ Module Program
         AddHandler Application.ThreadException, New _
         ThreadExceptionEventHandler(AddressOf GeneralErrorHandler)
         Application.Run(frmMain)
+        ' With a custom Sub Main the application framework does not save the settings at the end.
+        My.Settings.Save()
     End Sub
 
     Public Sub WriteLog(ByVal line As String)

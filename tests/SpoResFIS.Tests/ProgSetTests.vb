@@ -33,6 +33,18 @@ Public Class ProgSetTests
     End Sub
 
     <Fact>
+    Public Sub SaveKeepsTheSettingsNotReadInThisRun()
+        ' A first run: no user.config of this program yet, and only the port read before the settings are saved.
+        For Each config In Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories).Where(Function(f) f.Contains("SpoResFIS.Tests"))
+            File.Delete(config)
+        Next
+        Dim firstRun As New SpoResFIS.My.MySettings()
+        Dim port = firstRun.strCom1
+        firstRun.Save()
+        Assert.Equal("STA", New SpoResFIS.My.MySettings().strTuC0)
+    End Sub
+
+    <Fact>
     Public Sub PortTestsShowWhatTheDevicesSend()
         CreateRace()
         Using port1 As New SerialLine("test1"), port2 As New SerialLine("test2")
