@@ -403,6 +403,8 @@ Partial Public Class frmBIBs
                 dvBibs.Item(i).Item("numDrawOrder") = intDrawOrderStruct
                 If IsDBNull(dvBibs.Item(i).Item("numDrawGrp")) Then dvBibs.Item(i).Item("numDrawGrp") = 8
                 dvBibs.Item(i).EndEdit()
+            Else
+                intDrawOrderStruct -= 1
             End If
             intDrawOrderStruct += 1
         Next i

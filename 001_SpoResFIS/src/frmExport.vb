@@ -371,8 +371,8 @@ Public Class frmExport
                 .WriteAttributeString("Function", "Finishreferee")
                 .WriteElementString("Lastname", Trim(Strings.Right(myRD("txtFRName"), Len(myRD("txtFRName")) - InStr(myRD("txtFRName"), " "))))
                 .WriteElementString("Firstname", Trim(Strings.Left(myRD("txtFRName"), InStr(myRD("txtFRName"), " "))))
-                If Nz(myRD("txtFRName"), "") <> "" Then
-                    .WriteElementString("Nation", myRD("txtFRName"))
+                If Nz(myRD("txtFRNat"), "") <> "" Then
+                    .WriteElementString("Nation", myRD("txtFRNat"))
                 End If
                 .WriteEndElement() 'Jury
             End If

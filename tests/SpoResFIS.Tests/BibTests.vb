@@ -47,6 +47,8 @@ Public Class BibTests
             AnswerDialog("Open", DataFile("ec-standings.xlsx"))
             item.PerformClick()
         Next
+        ' DUPONT, without FIS points but with EC points, keeps his first-group place in the last pass; ROSSI, without any points, follows him there.
+        Execute("UPDATE tabCom SET numPtsECDisc = 100 WHERE txtLstName = 'DUPONT'", "UPDATE tabCom SET numPtsAct = 9999.99 WHERE txtLstName = 'ROSSI'")
         Settings.strDisc = discipline
         Dim bibs = OpenScreen(Of frmBIBs)(frmMain.enumWindows.BIBs)
         bibs.btnPrepareEC.PerformClick()
@@ -54,7 +56,7 @@ Public Class BibTests
         bibs.btnDrawEC.PerformClick()
         Main.ShowWindow(frmMain.enumWindows.Start)
         Dim bib = Column("numBIB", "SELECT * FROM tabCom")
-        Assert.Equal(4, bib.Values.Where(Function(b) b IsNot DBNull.Value).Distinct().Count())
+        Assert.Equal({1.0, 2.0, 3.0, 4.0}, bib.Values.OrderBy(Function(b) b).ToArray())
     End Sub
 
     <Fact>

@@ -81,6 +81,7 @@ Public Class CalculationTests
         Directory.CreateDirectory(folder)
         Settings.strDataPath = folder
         Dim export = OpenScreen(Of frmExport)(frmMain.enumWindows.Export)
+        Execute("UPDATE tabRac SET txtFRName = 'Anna Maier', txtFRNat = 'GER'")
         For Each button In {export.btnExportDispStud, export.btnExportTimeNet, export.btnExportAll, export.btnExportSpoResINFO, export.btnExportFisXml}
             AnswerDialog("OK")
             button.PerformClick()
@@ -92,6 +93,8 @@ Public Class CalculationTests
         Dim results = XDocument.Load(Path.Combine(folder, "AL0123.xml"))
         Assert.Equal("Fisresults", results.Root.Name.LocalName)
         Assert.Contains("500002", results.ToString())
+        Dim referee = results.Descendants().Single(Function(x) x.Name.LocalName = "Jury" AndAlso CStr(x.Attribute("Function")) = "Finishreferee")
+        Assert.Equal("GER", referee.Elements().Single(Function(x) x.Name.LocalName = "Nation").Value)
     End Sub
 
 End Class
