@@ -35,8 +35,8 @@ Public Class ProgSetTests
     <Fact>
     Public Sub SaveKeepsTheSettingsNotReadInThisRun()
         ' A first run: no user.config of this program yet, and only the port read before the settings are saved.
-        For Each config In Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories).Where(Function(f) f.Contains("SpoResFIS.Tests"))
-            File.Delete(config)
+        For Each config In Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)).GetFiles("user.config", SearchOption.AllDirectories).Where(Function(f) f.FullName.Contains("SpoResFIS.Tests"))
+            config.Delete()
         Next
         Dim firstRun As New SpoResFIS.My.MySettings()
         Dim port = firstRun.strCom1

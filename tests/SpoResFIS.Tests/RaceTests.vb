@@ -20,6 +20,8 @@ Public Class RaceTests
         Main.Show()
         Main.ShowWindow(frmMain.enumWindows.Start)
         Settings.blnRaceSaved = True
+        ' A live-timing connection that a failed test left open would make the next Timing screens connect to a host that is gone.
+        Settings.blnFisLiveConn = False
         Dim start = CType(Main.MdiChildren.Single(), frmStart)
         start.mnuCreate.PerformClick()
         Application.DoEvents()
