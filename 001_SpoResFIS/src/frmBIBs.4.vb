@@ -518,12 +518,21 @@ Partial Public Class frmBIBs
                             ' Cancelling keeps the focus in the cell until a number that is not
                             ' taken is entered.
                             e.Cancel = True
-                        Else
-                            dgvBIBs.Rows(intCurRow).Cells("numR1N").Value = intBibTarget
-                            dgvBIBs.Rows(intCurRow).Cells("txtStatus1").Value = "PRE1"
                         End If
                     End If
                 Next
+                If Not e.Cancel Then
+                    ' In a grid sorted by BIB the row keeps its place until the grid has left the cell, and
+                    ' the grid is shown the new order afterwards.
+                    CType(dgvBIBs.Rows(intCurRow).DataBoundItem, DataRowView).BeginEdit()
+                    objBS.RaiseListChangedEvents = False
+                    dgvBIBs.BeginInvoke(New MethodInvoker(Sub()
+                                                             objBS.RaiseListChangedEvents = True
+                                                             objBS.ResetBindings(False)
+                                                         End Sub))
+                    dgvBIBs.Rows(intCurRow).Cells("numR1N").Value = intBibTarget
+                    dgvBIBs.Rows(intCurRow).Cells("txtStatus1").Value = "PRE1"
+                End If
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)

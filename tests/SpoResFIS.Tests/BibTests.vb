@@ -71,19 +71,36 @@ Public Class BibTests
         bibs.btnOK.PerformClick()
         Assert.Equal("7", bibs.txtBIB.Text)
 
-        Dim meier = bibs.dgvBIBs.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Name").Value).StartsWith("MEIER"))
-        bibs.dgvBIBs.CurrentCell = meier.Cells("numBIB")
-        AnswerDialog("OK")
-        bibs.dgvBIBs.BeginEdit(True)
-        bibs.dgvBIBs.EditingControl.Text = "7"
-        Assert.False(bibs.dgvBIBs.EndEdit())
-        Assert.Equal("BIB 7 already exists!", meier.ErrorText)
-        bibs.dgvBIBs.CancelEdit()
-
         Main.ShowWindow(frmMain.enumWindows.Start)
         Dim com = Query("SELECT * FROM tabCom WHERE numBIB IS NOT NULL")
         Assert.Equal("ROSSI", com.Rows.Cast(Of DataRow).Single()("txtLstName"))
         Assert.Equal(7.0, com.Rows(0)("numR1N"))
+
+        Execute("UPDATE tabCom SET numBIB = 1, numR1N = 1 WHERE txtLstName = 'HUBER'", "UPDATE tabCom SET numBIB = 2, numR1N = 2 WHERE txtLstName = 'MEIER'",
+                "UPDATE tabCom SET numBIB = 4, numR1N = 4 WHERE txtLstName = 'DUPONT'")
+        bibs = OpenScreen(Of frmBIBs)(frmMain.enumWindows.BIBs)
+        Dim row = Function(name As String) bibs.dgvBIBs.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Name").Value).StartsWith(name))
+        ' A BIB refused as taken leaves the start number as it was.
+        bibs.dgvBIBs.CurrentCell = row("DUPONT").Cells("numBIB")
+        AnswerDialog("OK")
+        bibs.dgvBIBs.BeginEdit(True)
+        bibs.dgvBIBs.EditingControl.Text = "1"
+        Assert.False(bibs.dgvBIBs.EndEdit())
+        Assert.Equal("BIB 1 already exists!", row("DUPONT").ErrorText)
+        bibs.dgvBIBs.CancelEdit()
+        ' A free BIB typed into the grid sorted by BIB is taken, with its start number.
+        bibs.dgvBIBs.Sort(bibs.dgvBIBs.Columns("numBIB"), System.ComponentModel.ListSortDirection.Ascending)
+        bibs.dgvBIBs.CurrentCell = row("MEIER").Cells("numBIB")
+        bibs.dgvBIBs.BeginEdit(True)
+        bibs.dgvBIBs.EditingControl.Text = "8"
+        bibs.dgvBIBs.CurrentCell = row("HUBER").Cells("numBIB")
+        Assert.Equal("", row("MEIER").ErrorText)
+
+        Main.ShowWindow(frmMain.enumWindows.Start)
+        For Each name In {"numBIB", "numR1N"}
+            Dim saved = Column(name, "SELECT * FROM tabCom")
+            Assert.Equal({1.0, 8.0, 7.0, 4.0}, {saved("HUBER"), saved("MEIER"), saved("ROSSI"), saved("DUPONT")})
+        Next
     End Sub
 
     <Fact>
