@@ -141,7 +141,7 @@ Partial Public Class frmBIBs
                 .WriteElementString("fiscode", rdCom.Item("txtCode"))
                 .WriteStartElement("racerinfoJSON")
                 ' Four standings entries per racer: ECSL for the race discipline, ECSL overall,
-                ' WCSL with the event fixed to GS, and FIS for the race discipline. Points and
+                ' WCSL and FIS for the race discipline. Points and
                 ' rank are quoted, so they arrive as JSON strings, e.g. "points": "12.5".
                 .WriteCData("{
   ""standings"": [
@@ -159,7 +159,7 @@ Partial Public Class frmBIBs
     vbCrLf & "  }," &
     vbCrLf & "  {" &
     vbCrLf & "    ""category"": ""WCSL""," &
-    vbCrLf & "    ""event"": ""GS""," &
+    vbCrLf & "    ""event"": """ & rdSettings.Item("txtDiscID") & """," &
     vbCrLf & "    ""points"": """ & rdCom.Item("numPtsWCSL") & """," &
     vbCrLf & "    ""rank"": """ & rdCom.Item("numPtsWCSLPos") & """" &
     vbCrLf & "  }," &

@@ -187,7 +187,7 @@ Public Class frmComp
         ' Select() without arguments returns only current rows, so rows marked as deleted are not
         ' passed to this Update.
         Dim Dr() As DataRow = Ds.Tables("tabCom").Select
-        objDA.Update(Dr)
+        Dim intSaved As Integer = objDA.Update(Dr)
 
         'Saving the update datatable into the corresponding xml-file
         Dim dtbCom As DataTable = Ds.Tables("tabCom")
@@ -197,9 +197,7 @@ Public Class frmComp
         'Refreshing the contol-variable to Me.CLose
         My.Settings.blnRaceSaved = False
 
-        ' The number shown is what this second Update over the same rows returns, not the result
-        ' of the call above.
-        frmMain.lblStatusInfo.Text = objDA.Update(Dr) & " Dataset(s) saved!"
+        frmMain.lblStatusInfo.Text = intSaved & " Dataset(s) saved!"
 
     End Sub
 

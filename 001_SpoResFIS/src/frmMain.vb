@@ -553,6 +553,11 @@ Public Class frmMain
         End If
     End Sub
 
+    Private Sub server_ClientInfoReceived(ByVal obj As valdaLio, ByVal client As valdaLioClient, ByVal line As String) Handles server.ClientInfoReceived
+        ' A display is counted once its name line has come, as on the Timing screen.
+        server_ClientsChanged(obj, obj.ConnectedClientsCount, line)
+    End Sub
+
     Private Sub SetMainStatusInfo(ByVal iCount As Integer)
         ' For example, 3 clients gives "Info System (3)".
         ddbInfoSystem.Text = "Info System (" & iCount & ")"

@@ -727,7 +727,7 @@ Public Class frmRacInf
 
     Private Sub cboRacCat_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRacCat.Leave
         ' Levels run from 0 for the top categories to 4 for ENL. Text matching no case, free-typed
-        ' text and NJR included, leaves intRaceLevel as it was.
+        ' text included, leaves intRaceLevel as it was.
         Select Case Me.cboRacCat.Text
             Case "OWG", "WSC", "WC"
                 My.Settings.intRaceLevel = 0
@@ -735,7 +735,7 @@ Public Class frmRacInf
                 My.Settings.intRaceLevel = 1
             Case "NC"
                 My.Settings.intRaceLevel = 2
-            Case "FIS", "JUN", "NJC", "CIT", "UNI", "CHI"
+            Case "FIS", "JUN", "NJC", "NJR", "CIT", "UNI", "CHI"
                 My.Settings.intRaceLevel = 3
             Case "ENL"
                 My.Settings.intRaceLevel = 4

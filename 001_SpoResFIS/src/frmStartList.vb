@@ -21,8 +21,8 @@ Public Class frmStartList
     Private Sub LL_AutoDefineNewPage(ByVal sender As Object, ByVal e As AutoDefineNewPageEventArgs) Handles LL.AutoDefineNewPage
         ' Add content to the field 'Disziplin' in All Pages Sections
         LL.Variables.Add("SpoRes.Discipline", My.Settings.strDisc)
-        LL.Variables.Add("SpoRes.PreparedRun2", My.Settings.blnRun2)
-        LL.Variables.Add("SpoRes.PreparedRun3", My.Settings.blnRun2)
+        LL.Variables.Add("SpoRes.PreparedRun2", My.Settings.blnPreRun2)
+        LL.Variables.Add("SpoRes.PreparedRun3", My.Settings.blnPreRun3)
         LL.Variables.Add("SpoRes.TopBorder", My.Settings.intTopBorder)
         LL.Variables.Add("SpoRes.TopLogoHeight", My.Settings.intTopLogoHeight)
         LL.Variables.Add("SpoRes.LeftLogoWidth", My.Settings.intLeftLogoWidth)

@@ -54,54 +54,53 @@ Partial Public Class frmTiming
 
     Private Sub mnuPreDns_Click(sender As Object, e As EventArgs) Handles mnuPreDns.Click
         Dim tabCom As DataTable = ds.Tables("tabCom")
+        Dim xwTcWriter As XmlTextWriter = Nothing
 
         'TCP-Section opening
         If tcpFIS IsNot Nothing Then
-            ' The status changes below happen inside the live-timing block, so rows are only
-            ' marked DNS while tcpFIS is set.
-            Dim xwTcWriter As XmlTextWriter = GetLivetimingSection()
-            With xwTcWriter
-                .WriteStartElement("raceevent")
-                For Each dRow As DataRow In tabCom.Rows
-                    If dRow("txtStatus" & iRuns) Like "PRE*" Then
-                        ' A run's outcome is copied into every later run's status and sort
-                        ' columns, so the competitor keeps that outcome in later runs. The sort
-                        ' codes are DNS of run n = 4n+3 (7, 11, 15) and DNF of run n = 4n (4, 8,
-                        ' 12).
-                        Select Case iRuns
-                            Case 1
-                                dRow("txtStatusT") = "DNS1"
-                                dRow("txtStatus1") = "DNS1"
-                                dRow("numR1Sort") = 7
-                                dRow("txtStatus2") = "DNS1"
-                                dRow("numR2Sort") = 7
-                                dRow("txtStatus3") = "DNS1"
-                                dRow("numR3Sort") = 7
-                                ' Only run 1 writes a dns element, so the message for runs 2 and 3
-                                ' is an empty raceevent.
-                                .WriteStartElement("dns")
-                                .WriteAttributeString("bib", dRow("numBIB"))
-                                .WriteEndElement()
-                            Case 2
-                                dRow("txtStatusT") = "DNS2"
-                                dRow("txtStatus2") = "DNS2"
-                                dRow("numR2Sort") = 11
-                                dRow("txtStatus3") = "DNS2"
-                                dRow("numR3Sort") = 11
-                            Case 3
-                                dRow("txtStatusT") = "DNS3"
-                                dRow("txtStatus3") = "DNS3"
-                                dRow("numR3Sort") = 15
-                        End Select
-                        ' This marks the DNS as set by hand for the current run's start column.
-                        dRow("txtR" & iRuns & "SToD") = "MAN"
-                    End If
-                Next
-                'TCP-Section closing
-                .WriteEndElement()
-                ' The writer is closed before the send so its end elements are written out first.
-                .Close()
-            End With
+            xwTcWriter = GetLivetimingSection()
+            xwTcWriter.WriteStartElement("raceevent")
+        End If
+        For Each dRow As DataRow In tabCom.Rows
+            If dRow("txtStatus" & iRuns) Like "PRE*" Then
+                ' A run's outcome is copied into every later run's status and sort
+                ' columns, so the competitor keeps that outcome in later runs. The sort
+                ' codes are DNS of run n = 4n+3 (7, 11, 15) and DNF of run n = 4n (4, 8,
+                ' 12).
+                Select Case iRuns
+                    Case 1
+                        dRow("txtStatusT") = "DNS1"
+                        dRow("txtStatus1") = "DNS1"
+                        dRow("numR1Sort") = 7
+                        dRow("txtStatus2") = "DNS1"
+                        dRow("numR2Sort") = 7
+                        dRow("txtStatus3") = "DNS1"
+                        dRow("numR3Sort") = 7
+                    Case 2
+                        dRow("txtStatusT") = "DNS2"
+                        dRow("txtStatus2") = "DNS2"
+                        dRow("numR2Sort") = 11
+                        dRow("txtStatus3") = "DNS2"
+                        dRow("numR3Sort") = 11
+                    Case 3
+                        dRow("txtStatusT") = "DNS3"
+                        dRow("txtStatus3") = "DNS3"
+                        dRow("numR3Sort") = 15
+                End Select
+                If xwTcWriter IsNot Nothing Then
+                    xwTcWriter.WriteStartElement("dns")
+                    xwTcWriter.WriteAttributeString("bib", dRow("numBIB"))
+                    xwTcWriter.WriteEndElement()
+                End If
+                ' This marks the DNS as set by hand for the current run's start column.
+                dRow("txtR" & iRuns & "SToD") = "MAN"
+            End If
+        Next
+        If xwTcWriter IsNot Nothing Then
+            'TCP-Section closing
+            xwTcWriter.WriteEndElement()
+            ' The writer is closed before the send so its end elements are written out first.
+            xwTcWriter.Close()
             SendToFIS(sXmlFile)
         End If
     End Sub

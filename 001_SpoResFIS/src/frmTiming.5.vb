@@ -100,11 +100,11 @@ Partial Public Class frmTiming
             ' displays; other edited columns are still recalculated and saved.
             If strCurrCol = "txtR" & iRuns & "FT" Then
                 InfoSystemServer.SendCommandToAll("\HRT;" & strBIB & ";" & strCurrTime)
-            ElseIf strCurrCol = "txtR" & iRuns & "I1T" Then
+            ElseIf strCurrCol = "txtT" & iRuns & "I1T" Then
                 InfoSystemServer.SendCommandToAll("\HIT;" & strBIB & ";" & strCurrTime & ";I1")
-            ElseIf strCurrCol = "txtR" & iRuns & "I2T" Then
+            ElseIf strCurrCol = "txtT" & iRuns & "I2T" Then
                 InfoSystemServer.SendCommandToAll("\HIT;" & strBIB & ";" & strCurrTime & ";I2")
-            ElseIf strCurrCol = "txtR" & iRuns & "I3T" Then
+            ElseIf strCurrCol = "txtT" & iRuns & "I3T" Then
                 InfoSystemServer.SendCommandToAll("\HIT;" & strBIB & ";" & strCurrTime & ";I3")
             End If
         End If
@@ -146,11 +146,11 @@ Partial Public Class frmTiming
         If bSrvOn Then 'wenn TimingSystem online
             If strCurrCol = "txtR" & iRuns & "FT" Then
                 InfoSystemServer.SendCommandToAll("\HRT;" & strBIB & ";" & strCurrTime)
-            ElseIf strCurrCol = "txtR" & iRuns & "I1T" Then
+            ElseIf strCurrCol = "txtT" & iRuns & "I1T" Then
                 InfoSystemServer.SendCommandToAll("\HIT;" & strBIB & ";" & strCurrTime & ";I1")
-            ElseIf strCurrCol = "txtR" & iRuns & "I2T" Then
+            ElseIf strCurrCol = "txtT" & iRuns & "I2T" Then
                 InfoSystemServer.SendCommandToAll("\HIT;" & strBIB & ";" & strCurrTime & ";I2")
-            ElseIf strCurrCol = "txtR" & iRuns & "I3T" Then
+            ElseIf strCurrCol = "txtT" & iRuns & "I3T" Then
                 InfoSystemServer.SendCommandToAll("\HIT;" & strBIB & ";" & strCurrTime & ";I3")
             End If
         End If

@@ -21,8 +21,8 @@ Partial Public Class frmTiming
         If sTime = "" Then
             sNumTime = 0
         Else
-            ' dFstLap keeps the time as typed, before any previous total is added or
-            ' subtracted. The split diffs below compare this value with the reference splits.
+            ' dFstLap keeps the time as typed. Where a run time is typed from run 2 on, it becomes
+            ' the total computed below, so the diffs compare totals with the reference totals.
             sNumTime = clsConvertTime.TTN(sTime, 100)
             dFstLap = sNumTime
             ' Reformatting through TTS stores the text in the same form as the number.
@@ -55,6 +55,7 @@ Partial Public Class frmTiming
                         rw(0)("txtR" & iRuns & "I1T") = sTime
                         rw(0)("numR" & iRuns & "I1T") = sNumTime
                         sNumTime = sNumTime + rw(0)("numT" & iRuns - 1 & "T")
+                        dFstLap = sNumTime
                         sTime = clsConvertTime.TTS(sNumTime, 100, False)
                         rw(0)("txtT" & iRuns & "I1T") = sTime
                         rw(0)("numT" & iRuns & "I1T") = sNumTime
@@ -79,6 +80,21 @@ Partial Public Class frmTiming
                 SetDiffRankInt(iRuns, 1)
                 SetDiffRankIntTotal(iRuns, 1)
 
+                ' A zero reference means no finisher has set split references yet, so
+                ' the diff is sent as 0. A negative diff is written as a minus sign
+                ' before the absolute value.
+                If dFstInt1 = 0 Then
+                    dNumTime = 0
+                Else
+                    dNumTime = dFstLap - dFstInt1
+                End If
+                If dNumTime >= 0 Then
+                    sDiff = clsConvertTime.TTS(dNumTime, 100, False)
+                Else
+                    dNumTime = dNumTime * (-1)
+                    sDiff = "-" & clsConvertTime.TTS(dNumTime, 100, False)
+                End If
+
                 If Not tcpFIS Is Nothing Then
                     Dim xwsXmlSection As XmlTextWriter = GetLivetimingSection()
 
@@ -88,20 +104,6 @@ Partial Public Class frmTiming
                         .WriteAttributeString("i", 1)
                         .WriteAttributeString("bib", sBIB)
                         .WriteElementString("time", rw(0)("txtT" & iRuns & "I1T"))
-                        ' A zero reference means no finisher has set split references yet, so
-                        ' the diff is sent as 0. A negative diff is written as a minus sign
-                        ' before the absolute value.
-                        If dFstInt1 = 0 Then
-                            dNumTime = 0
-                        Else
-                            dNumTime = dFstLap - dFstInt1
-                        End If
-                        If dNumTime >= 0 Then
-                            sDiff = clsConvertTime.TTS(dNumTime, 100, False)
-                        Else
-                            dNumTime = dNumTime * (-1)
-                            sDiff = "-" & clsConvertTime.TTS(dNumTime, 100, False)
-                        End If
                         .WriteElementString("diff", sDiff)
                         .WriteElementString("rank", rw(0)("numT" & iRuns & "I1R"))
                         .WriteEndElement()
@@ -114,9 +116,7 @@ Partial Public Class frmTiming
                     SendToFIS(sXmlFile)
                 End If
 
-                ' sDiff is filled only inside the live timing block, so without tcpFIS the
-                ' diff field of this command stays empty. Field order is bib, total, diff,
-                ' rank, split tag.
+                ' Field order is bib, total, diff, rank, split tag.
                 If bSrvOn = True Then
                     InfoSystemServer.SendCommandToAll("\IT;" & sBIB & ";" & rw(0)("txtT" & iRuns & "I1T") & ";" & sDiff & ";" & rw(0)("numT" & iRuns & "I1R") & ";" & "I1")
                 End If
@@ -140,6 +140,7 @@ Partial Public Class frmTiming
                         rw(0)("txtR" & iRuns & "I2T") = sTime
                         rw(0)("numR" & iRuns & "I2T") = sNumTime
                         sNumTime = sNumTime + rw(0)("numT" & iRuns - 1 & "T")
+                        dFstLap = sNumTime
                         sTime = clsConvertTime.TTS(sNumTime, 100, False)
                         rw(0)("txtT" & iRuns & "I2T") = sTime
                         rw(0)("numT" & iRuns & "I2T") = sNumTime
@@ -160,6 +161,18 @@ Partial Public Class frmTiming
                 SetDiffRankInt(iRuns, 2)
                 SetDiffRankIntTotal(iRuns, 2)
 
+                If dFstInt2 = 0 Then
+                    dNumTime = 0
+                Else
+                    dNumTime = dFstLap - dFstInt2
+                End If
+                If dNumTime >= 0 Then
+                    sDiff = clsConvertTime.TTS(dNumTime, 100, False)
+                Else
+                    dNumTime = dNumTime * (-1)
+                    sDiff = "-" & clsConvertTime.TTS(dNumTime, 100, False)
+                End If
+
                 If Not tcpFIS Is Nothing Then
                     Dim xwsXmlSection As XmlTextWriter = GetLivetimingSection()
 
@@ -169,17 +182,6 @@ Partial Public Class frmTiming
                         .WriteAttributeString("i", 2)
                         .WriteAttributeString("bib", sBIB)
                         .WriteElementString("time", rw(0)("txtT" & iRuns & "I2T"))
-                        If dFstInt2 = 0 Then
-                            dNumTime = 0
-                        Else
-                            dNumTime = dFstLap - dFstInt2
-                        End If
-                        If dNumTime >= 0 Then
-                            sDiff = clsConvertTime.TTS(dNumTime, 100, False)
-                        Else
-                            dNumTime = dNumTime * (-1)
-                            sDiff = "-" & clsConvertTime.TTS(dNumTime, 100, False)
-                        End If
                         .WriteElementString("diff", sDiff)
                         .WriteElementString("rank", rw(0)("numT" & iRuns & "I2R"))
                         .WriteEndElement()
@@ -213,6 +215,7 @@ Partial Public Class frmTiming
                         rw(0)("txtR" & iRuns & "I3T") = sTime
                         rw(0)("numR" & iRuns & "I3T") = sNumTime
                         sNumTime = sNumTime + rw(0)("numT" & iRuns - 1 & "T")
+                        dFstLap = sNumTime
                         sTime = clsConvertTime.TTS(sNumTime, 100, False)
                         rw(0)("txtT" & iRuns & "I3T") = sTime
                         rw(0)("numT" & iRuns & "I3T") = sNumTime
@@ -233,6 +236,18 @@ Partial Public Class frmTiming
                 SetDiffRankInt(iRuns, 3)
                 SetDiffRankIntTotal(iRuns, 3)
 
+                If dFstInt3 = 0 Then
+                    dNumTime = 0
+                Else
+                    dNumTime = dFstLap - dFstInt3
+                End If
+                If dNumTime >= 0 Then
+                    sDiff = clsConvertTime.TTS(dNumTime, 100, False)
+                Else
+                    dNumTime = dNumTime * (-1)
+                    sDiff = "-" & clsConvertTime.TTS(dNumTime, 100, False)
+                End If
+
                 If Not tcpFIS Is Nothing Then
                     Dim xwsXmlSection As XmlTextWriter = GetLivetimingSection()
 
@@ -242,17 +257,6 @@ Partial Public Class frmTiming
                         .WriteAttributeString("i", 3)
                         .WriteAttributeString("bib", sBIB)
                         .WriteElementString("time", rw(0)("txtT" & iRuns & "I3T"))
-                        If dFstInt3 = 0 Then
-                            dNumTime = 0
-                        Else
-                            dNumTime = dFstLap - dFstInt3
-                        End If
-                        If dNumTime >= 0 Then
-                            sDiff = clsConvertTime.TTS(dNumTime, 100, False)
-                        Else
-                            dNumTime = dNumTime * (-1)
-                            sDiff = "-" & clsConvertTime.TTS(dNumTime, 100, False)
-                        End If
                         .WriteElementString("diff", sDiff)
                         .WriteElementString("rank", rw(0)("numT" & iRuns & "I3R"))
                         .WriteEndElement()

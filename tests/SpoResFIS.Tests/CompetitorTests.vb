@@ -89,20 +89,21 @@ Public Class CompetitorTests
         ImportCompetitors(comp, "HUBER", "MEIER", "DUPONT")
         comp = OpenScreen(Of frmComp)(frmMain.enumWindows.Competitors)
 
-        comp.mnuFormatLstNormal.PerformClick()
-        comp.mnuFormatFstUpper.PerformClick()
-        comp.numPtsDelete.PerformClick()
-        Assert.Equal(DBNull.Value, comp.dgvComp.Rows(0).Cells("numPtsAct").Value)
-        comp.mnuPtsUpdate.PerformClick()
-        Assert.Equal(8.25, comp.dgvComp.Rows(1).Cells("numPtsAct").Value)
-
         comp.mnuEdit.PerformClick()
         comp.dgvComp.ClearSelection()
         comp.dgvComp.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("txtCode").Value & "" = "500004").Selected = True
         CallHidden(GetType(Control), comp.dgvComp, "OnKeyDown", New KeyEventArgs(Keys.Delete))
         Assert.EndsWith("Dataset(s) deleted", Main.lblStatusInfo.Text)
 
+        comp.mnuFormatLstNormal.PerformClick()
+        comp.mnuFormatFstUpper.PerformClick()
+        comp.numPtsDelete.PerformClick()
+        Assert.Equal(DBNull.Value, comp.dgvComp.Rows(0).Cells("numPtsAct").Value)
+        comp.mnuPtsUpdate.PerformClick()
+        Assert.Equal(8.25, comp.dgvComp.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("txtCode").Value & "" = "500002").Cells("numPtsAct").Value)
+
         Main.ShowWindow(frmMain.enumWindows.Start)
+        Assert.Equal("2 Dataset(s) saved!", Main.lblStatusInfo.Text)
         Assert.False(Settings.blnRaceSaved)
         Dim com = Query("SELECT * FROM tabCom WHERE txtCode IS NOT NULL ORDER BY txtCode")
         Assert.Equal({"500001", "500002"}, com.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("txtCode"))).ToArray())

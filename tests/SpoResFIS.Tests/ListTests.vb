@@ -47,8 +47,11 @@ Public Class ListTests
     <Fact>
     Public Sub StartListsFollowTheBibsAndTheSecondRunOrder()
         RaceWithTimes()
+        ' Run 2 switched on, not yet prepared.
+        Settings.blnRun2 = True
         Dim list = OpenScreen(Of frmStartList)(frmMain.enumWindows.StartList)
         Dim shown = Press(list.llpcPrintEntryList, list.btnSL1Run)
+        Assert.Contains("SpoRes.PreparedRun2 = False", shown(0))
         list.chkNoHeader.Checked = True
         shown.AddRange(Press(list.llpcPrintEntryList, list.btnSL1Run, list.btnSL1Nation, list.btnDL))
         Assert.StartsWith("Project: StartList-1Run.lst", shown(0))
@@ -68,6 +71,7 @@ Public Class ListTests
         list = OpenScreen(Of frmStartList)(frmMain.enumWindows.StartList)
         Dim second = Press(list.llpcPrintEntryList, list.btnSL2Run).Single()
         Assert.StartsWith("Project: StartList-2Run.lst", second)
+        Assert.Contains("SpoRes.PreparedRun2 = True", second)
         Assert.True(second.IndexOf("HUBER Anton") < second.IndexOf("MEIER Beat"))
         Assert.DoesNotContain("ROSSI Carlo", second)
     End Sub

@@ -67,13 +67,13 @@ Public Class TimingTests
         End Using
     End Sub
 
-    ''' <summary>A time typed into a grid's run-time cell as a user types it; the cell is left for another row.</summary>
-    Private Shared Sub TypeTime(ByVal grid As DataGridView, ByVal bib As String, ByVal time As String)
+    ''' <summary>A time typed into a grid's run-time (or other) cell as a user types it; the cell is left for another row.</summary>
+    Private Shared Sub TypeTime(ByVal grid As DataGridView, ByVal bib As String, ByVal time As String, Optional ByVal column As String = "txtR1FT")
         Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("numBIB").Value) = bib)
-        grid.CurrentCell = row.Cells("txtR1FT")
+        grid.CurrentCell = row.Cells(column)
         grid.BeginEdit(True)
         grid.EditingControl.Text = time
-        grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) r IsNot row).Cells("txtR1FT")
+        grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) r IsNot row).Cells(column)
         Application.DoEvents()
     End Sub
 
@@ -106,17 +106,30 @@ Public Class TimingTests
         DoubleClick(timing.lblUSB)
         Environment.SetEnvironmentVariable("TIMY_USB", Nothing)
 
-        Execute("UPDATE tabCom SET txtStatus1 = 'OK1', numT1R = 1, numR2N = 1, txtStatus2 = 'PRE2', txtStatusT = 'PRE2' WHERE txtLstName = 'ROSSI'")
+        Execute("UPDATE tabCom SET txtStatus1 = 'OK1', numT1R = 1, numT1T = 60, numR2N = 1, txtStatus2 = 'PRE2', txtStatusT = 'PRE2' WHERE txtLstName = 'ROSSI'",
+                "UPDATE tabCom SET txtStatus2 = 'OK2', numR2FT = 112.71, numT2R = 1, numT2T = 120, numT2I1T = 89 WHERE txtLstName = 'DUPONT'")
         Settings.blnPreRun2 = True
         timing = OpenScreen(Of frmTiming)(frmMain.enumWindows.Timing)
         timing.mnuRun2.PerformClick()
         timing = CType(Main.MdiChildren.Single(), frmTiming)
         Assert.Equal(2, Settings.intRun)
-        CallHidden(GetType(frmTiming), timing, "ProcessPort", " 0003 C0  10:30:00.00", "1")
+        Using host As New FisHost()
+            timing.btnFisConnOpen.PerformClick()
+            FisHost.Pump(Function() timing.btnFisConnOpen.Text = "close connection")
+            Settings.strT1C2 = "I1"
+            CallHidden(GetType(frmTiming), timing, "ProcessPort", " 0003 C0  10:30:00.00", "1")
+            ' The run time at the split makes a total of 60.00 + 31.00, compared with the leader's 89.00 at that split.
+            CallHidden(GetType(frmTiming), timing, "ProcessPort", " 0003 c2  00:00:31.00", "1")
+            FisHost.Pump(Function() host.Lines.Any(Function(l) l.Contains("<diff>")))
+            Assert.Contains(host.Lines, Function(l) l.Contains("<diff>2.00</diff>"))
+            timing.btnFisConnOpen.PerformClick()
+            FisHost.Pump(Function() timing.btnFisConnOpen.Text = "open connection")
+        End Using
         CallHidden(GetType(frmTiming), timing, "ProcessPort", " 0003 MT  00:01:01.25", "1")
         FisHost.Pump(Function() Column("txtR2FT", "SELECT * FROM tabCom")("ROSSI") IsNot DBNull.Value)
         Assert.Equal("1:01.25", Column("txtR2FT", "SELECT * FROM tabCom")("ROSSI"))
         Assert.Equal("10.29", Column("txtR1FT", "SELECT * FROM tabCom")("ROSSI"))
+        Settings.strT1C2 = ""
         Settings.blnPreRun2 = False
         Settings.intRun = 1
     End Sub
@@ -124,16 +137,21 @@ Public Class TimingTests
     <Fact>
     Public Sub StatusMenuAndGeneralMenuChangeTheStatus()
         Dim timing = TimingScreen()
-        Dim grid = timing.dgvStartlist
-        Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = "4")
-        CallHidden(GetType(DataGridView), grid, "OnCellDoubleClick", New DataGridViewCellEventArgs(grid.Columns("txtStatus1").Index, row.Index))
+        Dim statusMenu = Sub(grid As DataGridView, bib As String)
+                             Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("numBIB").Value) = bib)
+                             CallHidden(GetType(DataGridView), grid, "OnCellDoubleClick", New DataGridViewCellEventArgs(grid.Columns("txtStatus1").Index, row.Index))
+                         End Sub
+        statusMenu(timing.dgvStartlist, "4")
         timing.tsmiDNS.PerformClick()
         timing.mnuPreStart.PerformClick()
+        ' Set back to PRE, ROSSI is set to DNS by the General menu with no FIS live-timing connection.
+        statusMenu(timing.dgvCurrent, "3")
+        timing.tsmiPRE.PerformClick()
+        timing.mnuPreDns.PerformClick()
         timing.mnuSave.PerformClick()
         Dim status = Column("txtStatus1", "SELECT * FROM tabCom")
-        Assert.Equal("DNS1", status("DUPONT"))
-        Assert.Equal("START1", status("ROSSI"))
-        Assert.Equal("MAN", Column("txtR1SToD", "SELECT * FROM tabCom")("ROSSI"))
+        Assert.Equal({"DNS1", "DNS1", "START1"}, {status("DUPONT"), status("ROSSI"), status("MEIER")})
+        Assert.Equal("MAN", Column("txtR1SToD", "SELECT * FROM tabCom")("MEIER"))
     End Sub
 
     <Fact>
@@ -141,6 +159,8 @@ Public Class TimingTests
         Using port1 As New SerialLine("timer2")
             Settings.strCom1 = port1.PortName
             Dim timing = TimingScreen()
+            timing.mnuInt1.PerformClick()
+            timing = CType(Main.MdiChildren.Single(), frmTiming)
             timing.mnuConnectionOpen.PerformClick()
             Using display As New Net.Sockets.TcpClient("127.0.0.1", 9000)
                 display.ReceiveTimeout = 5000
@@ -165,6 +185,13 @@ Public Class TimingTests
                 Assert.Equal(8, lines.Where(Function(l) l.StartsWith("\Comp;")).Count())
                 DoubleClick(timing.lblPort1)
                 port1.Send(" 0003 C0  10:15:30.12")
+                port1.Send(" 0004 C0  10:16:30.00")
+                FisHost.Pump(Function() timing.dgvCurrent.Rows.Count = 2)
+                ' A split typed into the grid goes out as typed, then with its diff, with no FIS live-timing connection.
+                TypeTime(timing.dgvCurrent, "3", "3120", "txtT1I1T")
+                FisHost.Pump(Function() lines.Any(Function(l) l.StartsWith("\IT;3;")))
+                Assert.Contains("\HIT;3;3120;I1", lines)
+                Assert.Contains("\IT;3;31.20;0.00;1;I1", lines)
                 port1.Send(" 0003 RT  00:01:05.33")
                 FisHost.Pump(Function() readTask.IsCompleted)
                 Assert.Contains("\Start;3", lines)
