@@ -187,6 +187,7 @@ namespace valdaLio
                 string sBack = "";
                 // The list numbering starts at 1.
                 int x=1;
+                lock (Clients)
                 foreach (Connections con in Clients)
                     sBack += x++.ToString() + ": " + con.ClientInfo+"\r\n";
                 return sBack;

@@ -90,9 +90,11 @@ public class ServerTests : IDisposable
         using var stay = new Client(port, "stay");
         WaitFor(() => server.ClientsConnected.Contains("stay"));
         var leave = new Client(port, "leave");
-        WaitFor(() => server.ClientsConnected.Contains("leave"));
+        // The count is reported after the client is listed, on the listener thread.
+        WaitFor(() => { lock (counts) return counts.Count == 2; });
         leave.Dispose();
         WaitFor(() => server.ClientsConnected == "1: stay\r\n");
+        WaitFor(() => { lock (counts) return counts.Count == 3; });
         lock (counts) Assert.Equal(new[] { 1, 2, 1 }, counts);
         server.SendToAll("still here");
         Assert.Equal("still here", stay.Reader.ReadLine());
