@@ -67,10 +67,10 @@ Public Class RaceTests
         info.txtPlace.Text = "Innsbruck"
         info.txtCodex.Text = "1234"
         info.cboDisc.Text = "GS"
-        Settings.intRaceLevel = 0
         info.cboRacCat.Text = "NJR"
         CallHidden(GetType(Control), info.cboRacCat, "OnLeave", EventArgs.Empty)
         Assert.Equal(3, Settings.intRaceLevel)
+        Settings.intRaceLevel = 1
         info.rbtM.PerformClick()
         info.ValidateChildren()
         Main.ShowWindow(frmMain.enumWindows.Start)
