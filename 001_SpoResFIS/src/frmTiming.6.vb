@@ -80,20 +80,7 @@ Partial Public Class frmTiming
                 SetDiffRankInt(iRuns, 1)
                 SetDiffRankIntTotal(iRuns, 1)
 
-                ' A zero reference means no finisher has set split references yet, so
-                ' the diff is sent as 0. A negative diff is written as a minus sign
-                ' before the absolute value.
-                If dFstInt1 = 0 Then
-                    dNumTime = 0
-                Else
-                    dNumTime = dFstLap - dFstInt1
-                End If
-                If dNumTime >= 0 Then
-                    sDiff = clsConvertTime.TTS(dNumTime, 100, False)
-                Else
-                    dNumTime = dNumTime * (-1)
-                    sDiff = "-" & clsConvertTime.TTS(dNumTime, 100, False)
-                End If
+                sDiff = SplitDiff(dFstLap, dFstInt1)
 
                 If Not tcpFIS Is Nothing Then
                     Dim xwsXmlSection As XmlTextWriter = GetLivetimingSection()
@@ -161,17 +148,7 @@ Partial Public Class frmTiming
                 SetDiffRankInt(iRuns, 2)
                 SetDiffRankIntTotal(iRuns, 2)
 
-                If dFstInt2 = 0 Then
-                    dNumTime = 0
-                Else
-                    dNumTime = dFstLap - dFstInt2
-                End If
-                If dNumTime >= 0 Then
-                    sDiff = clsConvertTime.TTS(dNumTime, 100, False)
-                Else
-                    dNumTime = dNumTime * (-1)
-                    sDiff = "-" & clsConvertTime.TTS(dNumTime, 100, False)
-                End If
+                sDiff = SplitDiff(dFstLap, dFstInt2)
 
                 If Not tcpFIS Is Nothing Then
                     Dim xwsXmlSection As XmlTextWriter = GetLivetimingSection()
@@ -236,17 +213,7 @@ Partial Public Class frmTiming
                 SetDiffRankInt(iRuns, 3)
                 SetDiffRankIntTotal(iRuns, 3)
 
-                If dFstInt3 = 0 Then
-                    dNumTime = 0
-                Else
-                    dNumTime = dFstLap - dFstInt3
-                End If
-                If dNumTime >= 0 Then
-                    sDiff = clsConvertTime.TTS(dNumTime, 100, False)
-                Else
-                    dNumTime = dNumTime * (-1)
-                    sDiff = "-" & clsConvertTime.TTS(dNumTime, 100, False)
-                End If
+                sDiff = SplitDiff(dFstLap, dFstInt3)
 
                 If Not tcpFIS Is Nothing Then
                     Dim xwsXmlSection As XmlTextWriter = GetLivetimingSection()
@@ -410,6 +377,17 @@ Partial Public Class frmTiming
         End Try
 
     End Sub
+
+    ''' <summary>
+    ''' The diff of a split time to the reference split. A zero reference means no finisher has set
+    ''' split references yet, so the diff is 0. A negative diff is written as a minus sign before
+    ''' the absolute value.
+    ''' </summary>
+    Private Function SplitDiff(ByVal dSplit As Double, ByVal dReference As Double) As String
+        If dReference = 0 Then Return clsConvertTime.TTS(0, 100, False)
+        If dSplit >= dReference Then Return clsConvertTime.TTS(dSplit - dReference, 100, False)
+        Return "-" & clsConvertTime.TTS(dReference - dSplit, 100, False)
+    End Function
 
     ''' <summary>
     ''' Ranks every competitor with a positive time at this split of the run. Rows are sorted by
