@@ -316,6 +316,36 @@ Partial Public Class frmTiming
                 ' Total ranks are recalculated before numT..R is read for the XML.
                 SetDiffRankTotal()
 
+                ' The first finisher finds dFstTime at 0, so the diff is 0 and that competitor
+                ' becomes the reference, with or without a live-timing connection. A later
+                ' finisher with an equal or lower total gets a minus diff and becomes the new
+                ' reference. Its splits become the new split references, and a missing split
+                ' stores 0, which turns off that split's diff.
+                If dFstTime = 0 Then
+                    dNumTime = 0
+                Else
+                    dNumTime = dFstLap - dFstTime
+                End If
+                If dNumTime <= 0 Then
+                    '*** first lap
+                    dFstTime = rw(0)("numT" & iRuns & "T")
+                    If IsDBNull(rw(0)("numT" & iRuns & "I1T")) = True Then
+                        dFstInt1 = 0
+                    Else
+                        dFstInt1 = rw(0)("numT" & iRuns & "I1T")
+                    End If
+                    If IsDBNull(rw(0)("numT" & iRuns & "I2T")) = True Then
+                        dFstInt2 = 0
+                    Else
+                        dFstInt2 = rw(0)("numT" & iRuns & "I2T")
+                    End If
+                    If IsDBNull(rw(0)("numT" & iRuns & "I3T")) = True Then
+                        dFstInt3 = 0
+                    Else
+                        dFstInt3 = rw(0)("numT" & iRuns & "I3T")
+                    End If
+                End If
+
                 If Not tcpFIS Is Nothing Then
                     Dim xwsXmlSection As XmlTextWriter = GetLivetimingSection()
 
@@ -324,17 +354,6 @@ Partial Public Class frmTiming
                         .WriteStartElement("finish")
                         .WriteAttributeString("bib", sBIB)
                         .WriteElementString("time", rw(0)("txtT" & iRuns & "T"))
-                        ' The first finisher finds dFstTime at 0, so the diff is 0 and the
-                        ' else branch makes that competitor the reference. A later finisher
-                        ' with an equal or lower total also takes this branch, gets a minus
-                        ' diff and becomes the new reference. Its splits become the new split
-                        ' references, and a missing split stores 0, which turns off that
-                        ' split's diff.
-                        If dFstTime = 0 Then
-                            dNumTime = 0
-                        Else
-                            dNumTime = dFstLap - dFstTime
-                        End If
                         If dNumTime > 0 Then
                             sDiff = clsConvertTime.TTS(dNumTime, 100, False)
                             .WriteElementString("diff", sDiff)
@@ -342,23 +361,6 @@ Partial Public Class frmTiming
                             dNumTime = dNumTime * (-1)
                             sDiff = clsConvertTime.TTS(dNumTime, 100, False)
                             .WriteElementString("diff", "-" & sDiff)
-                            '*** first lap
-                            dFstTime = rw(0)("numT" & iRuns & "T")
-                            If IsDBNull(rw(0)("numT" & iRuns & "I1T")) = True Then
-                                dFstInt1 = 0
-                            Else
-                                dFstInt1 = rw(0)("numT" & iRuns & "I1T")
-                            End If
-                            If IsDBNull(rw(0)("numT" & iRuns & "I2T")) = True Then
-                                dFstInt2 = 0
-                            Else
-                                dFstInt2 = rw(0)("numT" & iRuns & "I2T")
-                            End If
-                            If IsDBNull(rw(0)("numT" & iRuns & "I3T")) = True Then
-                                dFstInt3 = 0
-                            Else
-                                dFstInt3 = rw(0)("numT" & iRuns & "I3T")
-                            End If
                         End If
                         .WriteElementString("rank", rw(0)("numT" & iRuns & "R"))
                         .WriteEndElement()

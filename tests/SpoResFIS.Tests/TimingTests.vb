@@ -174,7 +174,7 @@ Public Class TimingTests
                                                       SyncLock lines
                                                           lines.Add(l)
                                                       End SyncLock
-                                                      If l Is Nothing OrElse l.StartsWith("\RT") Then Exit Do
+                                                      If l Is Nothing OrElse l.StartsWith("\IT;4;") Then Exit Do
                                                   Loop
                                               End Sub)
                 FisHost.Pump(Function() lines.Contains("\CompEnd"))
@@ -186,16 +186,20 @@ Public Class TimingTests
                 DoubleClick(timing.lblPort1)
                 port1.Send(" 0003 C0  10:15:30.12")
                 port1.Send(" 0004 C0  10:16:30.00")
-                FisHost.Pump(Function() timing.dgvCurrent.Rows.Count = 2)
+                port1.Send(" 0001 C0  10:17:00.00")
+                FisHost.Pump(Function() timing.dgvCurrent.Rows.Count = 3)
                 ' A split typed into the grid goes out as typed, then with its diff, with no FIS live-timing connection.
                 TypeTime(timing.dgvCurrent, "3", "3120", "txtT1I1T")
                 FisHost.Pump(Function() lines.Any(Function(l) l.StartsWith("\IT;3;")))
                 Assert.Contains("\HIT;3;3120;I1", lines)
                 Assert.Contains("\IT;3;31.20;0.00;1;I1", lines)
                 port1.Send(" 0003 RT  00:01:05.33")
-                FisHost.Pump(Function() readTask.IsCompleted)
+                FisHost.Pump(Function() lines.Any(Function(l) l.StartsWith("\RT;3")))
                 Assert.Contains("\Start;3", lines)
-                Assert.StartsWith("\RT;3", lines.Last())
+                ' The finisher's split is the reference for the next typed split.
+                TypeTime(timing.dgvCurrent, "4", "3050", "txtT1I1T")
+                FisHost.Pump(Function() readTask.IsCompleted)
+                Assert.Equal("\IT;4;30.50;-0.70;1;I1", lines.Last())
                 DoubleClick(timing.lblPort1)
             End Using
             FisHost.Pump(Function() timing.mnuInfoSystem.Text = "Info System (0)")
