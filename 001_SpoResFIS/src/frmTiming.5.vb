@@ -43,10 +43,11 @@ Partial Public Class frmTiming
     End Sub
     ''' <summary>
     ''' True when the current cell was edited. Mono commits the edit before CellLeave and never sets
-    ''' IsCurrentCellDirty, so a value that differs from the one the edit began with counts too.
+    ''' IsCurrentCellDirty, so a value that differs from the one the edit began with counts too. An
+    ''' empty cell that Mono commits as "" while it rebuilds the rows is no edit.
     ''' </summary>
     Private Function CellEdited(dgv As DataGridView) As Boolean
-        CellEdited = dgv.IsCurrentCellDirty OrElse (dgv.CurrentCell Is celEditStart AndAlso Not Equals(objEditStartValue, celEditStart.Value))
+        CellEdited = dgv.IsCurrentCellDirty OrElse (dgv.CurrentCell Is celEditStart AndAlso Convert.ToString(objEditStartValue) <> Convert.ToString(celEditStart.Value))
         If dgv.CurrentCell Is celEditStart Then celEditStart = Nothing
     End Function
     ''' <summary>
