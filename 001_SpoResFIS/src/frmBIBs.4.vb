@@ -522,11 +522,13 @@ Partial Public Class frmBIBs
                     End If
                 Next
                 If Not e.Cancel Then
-                    ' In a grid sorted by BIB the row keeps its place until the grid has left the cell, and
-                    ' the grid is shown the new order afterwards.
-                    CType(dgvBIBs.Rows(intCurRow).DataBoundItem, DataRowView).BeginEdit()
+                    ' In a grid sorted by BIB the row keeps its place until the grid has left the cell, then
+                    ' this row's edit is ended, whichever row is current then, and the grid is shown the new order.
+                    Dim rowBIB As DataRowView = dgvBIBs.Rows(intCurRow).DataBoundItem
+                    rowBIB.BeginEdit()
                     objBS.RaiseListChangedEvents = False
                     dgvBIBs.BeginInvoke(New MethodInvoker(Sub()
+                                                             rowBIB.EndEdit()
                                                              objBS.RaiseListChangedEvents = True
                                                              objBS.ResetBindings(False)
                                                          End Sub))

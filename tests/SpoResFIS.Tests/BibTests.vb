@@ -95,11 +95,17 @@ Public Class BibTests
         bibs.dgvBIBs.EditingControl.Text = "8"
         bibs.dgvBIBs.CurrentCell = row("HUBER").Cells("numBIB")
         Assert.Equal("", row("MEIER").ErrorText)
+        ' A second free BIB there, left by sorting on another column as a header click does, is taken too.
+        bibs.dgvBIBs.CurrentCell = row("DUPONT").Cells("numBIB")
+        bibs.dgvBIBs.BeginEdit(True)
+        bibs.dgvBIBs.EditingControl.Text = "9"
+        bibs.dgvBIBs.Sort(bibs.dgvBIBs.Columns("Name"), System.ComponentModel.ListSortDirection.Ascending)
+        Application.DoEvents()
 
         Main.ShowWindow(frmMain.enumWindows.Start)
         For Each name In {"numBIB", "numR1N"}
             Dim saved = Column(name, "SELECT * FROM tabCom")
-            Assert.Equal({1.0, 8.0, 7.0, 4.0}, {saved("HUBER"), saved("MEIER"), saved("ROSSI"), saved("DUPONT")})
+            Assert.Equal({1.0, 8.0, 7.0, 9.0}, {saved("HUBER"), saved("MEIER"), saved("ROSSI"), saved("DUPONT")})
         Next
     End Sub
 
