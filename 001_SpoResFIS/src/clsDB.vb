@@ -133,15 +133,20 @@ Module clsDB
         objCMD.CommandText = "Select txtSysParaValue FROM tabSysPara " & _
                              "WHERE SysParaID = ?"
         objCMD.Parameters.AddWithValue("@SysParaID", If(strSysParaID, ""))
-        objRD = objCMD.ExecuteReader
-        objRD.Read()
-        Dim strSysPara As String
-        If IsDBNull(objRD("txtSysParaValue")) Then
-            strSysPara = ""
-        Else
-            strSysPara = objRD("txtSysParaValue")
-        End If
-        objConn.Close()
+        Dim strSysPara As String = ""
+        Try
+            objRD = objCMD.ExecuteReader
+            If objRD.Read() Then
+                If IsDBNull(objRD("txtSysParaValue")) Then
+                    strSysPara = ""
+                Else
+                    strSysPara = objRD("txtSysParaValue")
+                End If
+            End If
+        Finally
+            If objRD IsNot Nothing Then objRD.Close()
+            objConn.Close()
+        End Try
         Return strSysPara
     End Function
     Public Function getRaceData(strValue As String, _
@@ -156,15 +161,21 @@ Module clsDB
                            " FROM " & strTable & _
                            " WHERE " & strIDField & " = " & strID
         End With
-        Dim rd As OleDbDataReader = objCMD.ExecuteReader
-        rd.Read()
-        Dim strRaceValue As String
-        If IsDBNull(rd(strValue)) Then
-            strRaceValue = ""
-        Else
-            strRaceValue = rd(strValue)
-        End If
-        objConn.Close()
+        Dim rd As OleDbDataReader = Nothing
+        Dim strRaceValue As String = ""
+        Try
+            rd = objCMD.ExecuteReader
+            If rd.Read() Then
+                If IsDBNull(rd(strValue)) Then
+                    strRaceValue = ""
+                Else
+                    strRaceValue = rd(strValue)
+                End If
+            End If
+        Finally
+            If rd IsNot Nothing Then rd.Close()
+            objConn.Close()
+        End Try
         Return strRaceValue
     End Function
     Public Function getNat(lngID As Long) As String
