@@ -314,10 +314,10 @@ Public Class clsTimeSettings
     <TypeConverter(GetType(NewLineStringConverter))>
     Public Property NewLine_2 As String
         Get
-            Return My.Settings.strNewLine1
+            Return My.Settings.strNewLine2
         End Get
         Set(value As String)
-            My.Settings.strNewLine1 = value
+            My.Settings.strNewLine2 = value
         End Set
     End Property
 
