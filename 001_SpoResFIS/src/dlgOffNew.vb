@@ -52,8 +52,12 @@ Public Class dlgOffNew
             objCmd.Parameters.AddWithValue("@Nat", cboNat.Text)
             ' The TD number is stored as text in txtInf1.
             objCmd.Parameters.AddWithValue("@Inf1", txtTDNr.Text)
-            objCmd.ExecuteNonQuery()
-            clsDB.objConnMAS.Close()
+            Try
+                objCmd.ExecuteNonQuery()
+            Finally
+                objCmd.Dispose()
+                clsDB.objConnMAS.Close()
+            End Try
             Me.Close()
         End If
 
