@@ -275,11 +275,11 @@ Partial Public Class frmBIBs
                     Next
                 End With
 
-                pgbBIBs.Value = 0
-                pgbBIBs.Visible = False
-                Cursor.Current = Cursors.Default
             End If
         End If
+        pgbBIBs.Value = 0
+        pgbBIBs.Visible = False
+        Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub btnDrawFIS_Click(sender As Object, e As EventArgs) Handles btnDrawFIS.Click
