@@ -44,7 +44,7 @@ Partial Public Class frmBIBs
                 i = 14
                 ' Walks back from index 14 to count how many of the tied racers are already inside
                 ' the top 15.
-                Do While dvBibs.Item(i).Item("numPtsECDisc") = dvBibs.Item(i - 1).Item("numPtsECDisc")
+                Do While i > 0 AndAlso dvBibs.Item(i).Item("numPtsECDisc") = dvBibs.Item(i - 1).Item("numPtsECDisc")
                     intNbPtsRangs14 += 1
                     i -= 1
                 Loop
@@ -229,7 +229,7 @@ Partial Public Class frmBIBs
                     If dvBibs.Item(6).Item("numPtsECDisc") = dvBibs.Item(7).Item("numPtsECDisc") Then 'punkte acine < EC face
                         intNbPtsRangs6 = 1
                         i = 6
-                        Do While dvBibs.Item(i).Item("numPtsECDisc") = dvBibs.Item(i - 1).Item("numPtsECDisc")
+                        Do While i > 0 AndAlso dvBibs.Item(i).Item("numPtsECDisc") = dvBibs.Item(i - 1).Item("numPtsECDisc")
                             intNbPtsRangs6 += 1
                             i -= 1
                         Loop
@@ -398,6 +398,9 @@ Partial Public Class frmBIBs
         dvBibs.RowFilter = "numPtsAct = 9999.99"
 
         For i = 0 To dvBibs.Count - 1
+            Do While listOfUsedRandomIntegers.Contains(intDrawOrderStruct)
+                intDrawOrderStruct += 1
+            Loop
             If IsDBNull(dvBibs.Item(i).Item("numDrawOrder")) Then
                 dvBibs.Item(i).BeginEdit()
                 dvBibs.Item(i).Item("numDrawOrder") = intDrawOrderStruct
@@ -414,7 +417,8 @@ Partial Public Class frmBIBs
             ' read as the group number.
             .Sort(dgvBIBs.Columns("numDrawOrder"), System.ComponentModel.ListSortDirection.Ascending)
             For i = 0 To dgvBIBs.RowCount - 1
-                If dgvBIBs.Item(3, i).Value = 1 Then
+                If IsDBNull(dgvBIBs.Item(3, i).Value) Then
+                ElseIf dgvBIBs.Item(3, i).Value = 1 Then
                     .Rows(i).DefaultCellStyle.BackColor = Color.IndianRed
                 ElseIf dgvBIBs.Item(3, i).Value = 2 Then
                     .Rows(i).DefaultCellStyle.BackColor = Color.LightGreen

@@ -57,6 +57,15 @@ Public Class BibTests
         Main.ShowWindow(frmMain.enumWindows.Start)
         Dim bib = Column("numBIB", "SELECT * FROM tabCom")
         Assert.Equal({1.0, 2.0, 3.0, 4.0}, bib.Values.OrderBy(Function(b) b).ToArray())
+
+        ' Sixteen racers on equal EC points, as early in a season, all form the first group; a racer without any points stays without a group.
+        Execute(Enumerable.Range(5, 12).Select(Function(n) "INSERT INTO tabCom (txtCode, txtLstName, numPtsAct) VALUES ('" & n & "', 'R" & n & "', 50)").Concat({
+                "UPDATE tabCom SET numPtsECDisc = 10, numDrawOrder = NULL, numDrawGrp = NULL",
+                "INSERT INTO tabCom (txtCode, txtLstName) VALUES ('17', 'R17')"}).ToArray())
+        OpenScreen(Of frmBIBs)(frmMain.enumWindows.BIBs).btnPrepareEC.PerformClick()
+        Main.ShowWindow(frmMain.enumWindows.Start)
+        Assert.Equal(16, Query("SELECT * FROM tabCom WHERE numDrawGrp = 1").Rows.Count)
+        Assert.Equal(DBNull.Value, Column("numDrawGrp", "SELECT * FROM tabCom")("R17"))
     End Sub
 
     <Fact>
