@@ -107,6 +107,10 @@ Partial Public Class frmBIBs
         ' unassigned by this run.
         For Each drCO As DataRow In dtCom.Rows
             drCO("numR2N") = DBNull.Value
+            If CStr(Nz(drCO("txtStatus3"))) = "DNQ2" Then
+                drCO("txtStatus3") = DBNull.Value
+                drCO("numR2Sort") = DBNull.Value
+            End If
         Next
 
         ' Competitors without a valid first run keep their first-run status for the second run.

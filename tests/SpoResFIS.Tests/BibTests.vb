@@ -136,6 +136,18 @@ Public Class BibTests
         Assert.Equal({1.0, 2.0}, {n2("HUBER"), n2("MEIER")})
         Dim status = Column("txtStatus2", "SELECT * FROM tabCom")
         Assert.Equal({"PRE2", "DNQ2", "DNF1"}, {status("HUBER"), status("ROSSI"), status("DUPONT")})
+
+        ' Prepared again with a higher limit, ROSSI qualifies and keeps no mark of the earlier DNQ.
+        bibs = OpenScreen(Of frmBIBs)(frmMain.enumWindows.BIBs)
+        bibs.tbcBIBs.SelectedIndex = 1
+        bibs.txtCompReverse2.Text = "2"
+        bibs.txtCompLimit2.Text = "3"
+        AnswerDialog("Yes")
+        bibs.btnPrepareRun2.PerformClick()
+        Main.ShowWindow(frmMain.enumWindows.Start)
+        Dim rossi = Query("SELECT * FROM tabCom WHERE txtLstName = 'ROSSI'").Rows(0)
+        Assert.Equal({"PRE2", ""}, {rossi("txtStatus2"), rossi("txtStatus3").ToString()})
+        Assert.Equal(DBNull.Value, rossi("numR2Sort"))
     End Sub
 
     <Fact>
