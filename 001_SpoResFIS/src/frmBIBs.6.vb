@@ -38,6 +38,7 @@ Partial Public Class frmBIBs
         Dim writer As XmlTextWriter
 
         conSoft = getConn(Application.StartupPath & "\SpoRes.accdb")
+        Try
         rdSettings = getRD("SELECT * FROM tabRac", conSoft, True)
         ' Only run 1 is read, so the slope always comes from the first run.
         rdRnsData = getRD("SELECT * FROM tabRns WHERE RunID = " & 1, conSoft, True)
@@ -212,7 +213,9 @@ Partial Public Class frmBIBs
 
         ' Closed only after the last send, because the readers above need the connection open
         ' while their rows are written.
+        Finally
         conSoft.Close()
+        End Try
     End Sub
 
     ''' <summary>
