@@ -58,6 +58,8 @@ Partial Public Class frmBIBs
 
     Private Async Sub btnSendDrawSelection_Click(sender As Object, e As EventArgs) Handles btnSendDrawSelection.Click
 
+        If dgvBIBs.CurrentRow Is Nothing Then Exit Sub
+
         ' Ensure the TCP connection exists and is active before proceeding
         If Me.tcpFIS Is Nothing Then
             MessageBox.Show("The FIS-Host is not connected!", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -138,6 +140,8 @@ Partial Public Class frmBIBs
         ordDraw = clsDB.getRD("SELECT * FROM tabRns WHERE RunID = " & My.Settings.intRun & "", connDraw, True)
 
         Dim sTime As String = ordDraw("txtRStT")
+        ordDraw.Close()
+        connDraw.Close()
         Dim sDate As Date = My.Settings.datDate
 
         ' Start a new XML object
