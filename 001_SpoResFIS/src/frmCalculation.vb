@@ -478,27 +478,27 @@ Public Class frmCalculation
 
     Private Sub txtFValue_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFValue.Leave
         ' The F-value is stored rounded to a whole number, matching the Integer used in CalcPts.
-        My.Settings.dblFValue = CInt(txtFValue.Text)
+        If IsNumeric(txtFValue.Text) Then My.Settings.dblFValue = CInt(txtFValue.Text)
     End Sub
 
     Private Sub txtPenaltyMin_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPenaltyMin.Leave
-        My.Settings.dblPenMin = CDbl(txtPenaltyMin.Text)
+        If IsNumeric(txtPenaltyMin.Text) Then My.Settings.dblPenMin = CDbl(txtPenaltyMin.Text)
     End Sub
 
     Private Sub txtPenaltyMax_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPenaltyMax.Leave
-        My.Settings.dblPenMax = CDbl(txtPenaltyMax.Text)
+        If IsNumeric(txtPenaltyMax.Text) Then My.Settings.dblPenMax = CDbl(txtPenaltyMax.Text)
     End Sub
 
     Private Sub txtAdder_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAdder.Leave
-        My.Settings.dblAdder = CDbl(txtAdder.Text)
+        If IsNumeric(txtAdder.Text) Then My.Settings.dblAdder = CDbl(txtAdder.Text)
     End Sub
 
     Private Sub txtZValue_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtZValue.Leave
-        My.Settings.dblZValue = CDbl(txtZValue.Text)
+        If IsNumeric(txtZValue.Text) Then My.Settings.dblZValue = CDbl(txtZValue.Text)
     End Sub
 
     Private Sub txtPointsMax_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPointsMax.Leave
-        My.Settings.dblPtsMax = CDbl(txtPointsMax.Text)
+        If IsNumeric(txtPointsMax.Text) Then My.Settings.dblPtsMax = CDbl(txtPointsMax.Text)
     End Sub
 
 End Class
