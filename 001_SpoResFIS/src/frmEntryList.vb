@@ -81,15 +81,18 @@ Public Class frmEntryList
         Dim strSql As String
         Dim dr As DataRow
 
-        strSql = "SELECT * FROM tabRac"
-        dtRac = clsDB.getDatas(strSql, cnSpoRes)
-        ' tabRac must hold at least one row, or this indexing throws. Only the first row is used.
-        ' Each value is passed as text, and a DBNull gives an empty string.
-        dr = dtRac.Rows(0)
-        For Each dcColumn As DataColumn In dtRac.Columns
-            LL.Variables.Add("SpoRes.Race." & dcColumn.ColumnName, dr(dcColumn).ToString)
-        Next
-        cnSpoRes.Close()
+        Try
+            strSql = "SELECT * FROM tabRac"
+            dtRac = clsDB.getDatas(strSql, cnSpoRes)
+            ' tabRac must hold at least one row, or this indexing throws. Only the first row is used.
+            ' Each value is passed as text, and a DBNull gives an empty string.
+            dr = dtRac.Rows(0)
+            For Each dcColumn As DataColumn In dtRac.Columns
+                LL.Variables.Add("SpoRes.Race." & dcColumn.ColumnName, dr(dcColumn).ToString)
+            Next
+        Finally
+            cnSpoRes.Close()
+        End Try
     End Sub
 
     Private Sub btnELPoints_Click(sender As Object, e As EventArgs) Handles btnELPoints.Click
@@ -323,10 +326,9 @@ Public Class frmEntryList
         dtSource = clsDB.getDatas(sSQL, cnSpoRes)
         For Each row In dtSource.Rows
             ' Counts competitors of this nation by filtering every competitor's txtNat. For
-            ' example, three AUT rows and two SUI rows give the rows (AUT, "3") and (SUI, "2"). A
-            ' nation value containing a single quote ends the literal early and makes the filter
-            ' expression invalid. A null nation becomes '' and so counts 0.
-            viewMain.RowFilter = "txtNat = '" & row("txtNat").ToString & "'"
+            ' example, three AUT rows and two SUI rows give the rows (AUT, "3") and (SUI, "2").
+            ' Single quotes in a nation value are doubled, and a null nation counts the null rows.
+            viewMain.RowFilter = If(IsDBNull(row("txtNat")), "txtNat IS NULL", "txtNat = '" & row("txtNat").ToString.Replace("'", "''") & "'")
             dr = dtNames.NewRow()
             dr("Name") = row("txtNat")
             dr("Count") = viewMain.Count
@@ -336,6 +338,7 @@ Public Class frmEntryList
         dsSource.Tables.Add(dtNames)
         dsSource.Tables(2).TableName = "Nations"
 
+        cnSpoRes.Close()
         Return dsSource
     End Function
 
