@@ -505,7 +505,7 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuConnectionClose_Click(sender As Object, e As EventArgs) Handles mnuConnectionClose.Click
-        server.Stop()
+        If server IsNot Nothing Then server.Stop()
     End Sub
 
     Private Sub mnuClientsConnected_Click(sender As Object, e As EventArgs) Handles mnuClientsConnected.Click
