@@ -106,7 +106,7 @@ Public Class frmProgSet
     ' Process Receive  from serial port 1 
     Private Sub BytesReceived1(ByVal Bytes() As Byte)
         ' Runs on the GUI thread through BeginInvoke. Chunks of up to 16 bytes build up in
-        ' sReadBuffer1 until a CR arrives. Each call shows at most one CR-terminated line, with
+        ' sReadBuffer1 until a CR arrives. Each call shows every CR-terminated line, with
         ' the newest at the top.
         Dim sNeuerString, sZeile As String
         Dim intPosRuf As Integer = 0
@@ -117,11 +117,12 @@ Public Class frmProgSet
         ' InStr is 1-based and Left keeps the CR. For "ab" & vbCr & "cd", the position is 3, "ab"
         ' & vbCr is shown and "cd" (length 5 - 3) stays buffered.
         intPosRuf = InStr(sReadBuffer1, vbCr)
-        If intPosRuf > 0 Then
+        Do While intPosRuf > 0
             sZeile = Strings.Left(sReadBuffer1, intPosRuf)
             Me.txtPort1Test.Text = sZeile & vbCrLf & txtPort1Test.Text
             sReadBuffer1 = Strings.Right(sReadBuffer1, Len(sReadBuffer1) - intPosRuf)
-        End If
+            intPosRuf = InStr(sReadBuffer1, vbCr)
+        Loop
     End Sub
 
     ' Process Receive  from serial port 2 
@@ -132,13 +133,14 @@ Public Class frmProgSet
         sNeuerString = System.Text.Encoding.ASCII.GetString(Bytes)
         sReadBuffer2 = sReadBuffer2 & sNeuerString
 
-        ' A second CR in the same chunk stays in sReadBuffer2 until the next chunk arrives.
+        ' Every CR-terminated line of the chunk is shown, as on port 1.
         intPosRuf = InStr(sReadBuffer2, vbCr)
-        If intPosRuf > 0 Then
+        Do While intPosRuf > 0
             sZeile = Strings.Left(sReadBuffer2, intPosRuf)
             Me.txtPort2Test.Text = sZeile & vbCrLf & txtPort2Test.Text
             sReadBuffer2 = Strings.Right(sReadBuffer2, Len(sReadBuffer2) - intPosRuf)
-        End If
+            intPosRuf = InStr(sReadBuffer2, vbCr)
+        Loop
     End Sub
 #End Region
 
@@ -532,9 +534,9 @@ Public Class frmProgSet
 
         If detect IsNot Nothing Then
             For Each z As String In detect
-                cboCom1RS232.Items.Add(z)
-                cboCom2RS232.Items.Add(z)
-                cboComSB.Items.Add(z)
+                If sPort = "" OrElse sPort = "Port1" Then cboCom1RS232.Items.Add(z)
+                If sPort = "" OrElse sPort = "Port2" Then cboCom2RS232.Items.Add(z)
+                If sPort = "" OrElse sPort = "PortSB" Then cboComSB.Items.Add(z)
             Next
         End If
     End Sub
@@ -635,28 +637,38 @@ Public Class frmProgSet
         Dim dialog As OpenFileDialog = New OpenFileDialog
         With dialog
             .Title = "Select a Logo ..."
-            .InitialDirectory = My.Settings.strPicPath
+            If File.Exists(My.Settings.strPicPath) Then
+                .InitialDirectory = Path.GetDirectoryName(My.Settings.strPicPath)
+            Else
+                .InitialDirectory = My.Settings.strPicPath
+            End If
             .DefaultExt = "*.jpg"
 
             If (.ShowDialog() = DialogResult.OK) Then
-                ' An unreadable file throws here, before any picture or setting is changed.
-                Dim imgLogo As Image = Image.FromFile(.FileName)
+                ' An unreadable file is reported here, before any picture or setting is changed.
+                Dim imgLogo As Image
+                Try
+                    imgLogo = Image.FromFile(.FileName)
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    Exit Sub
+                End Try
                 Select Case sLogo
                     Case "TopLogo"
-                        Me.picTopLogo.Image = imgLogo
+                        ReplaceLogo(Me.picTopLogo, imgLogo)
                         My.Settings.strTopLogo = .FileName
                     Case "RightLogo"
-                        Me.picRightLogo.Image = imgLogo
+                        ReplaceLogo(Me.picRightLogo, imgLogo)
                         My.Settings.strRightLogo = .FileName
                     Case "LeftLogo"
-                        Me.picLeftLogo.Image = imgLogo
+                        ReplaceLogo(Me.picLeftLogo, imgLogo)
                         My.Settings.strLeftLogo = .FileName
                     Case "BottomLogo"
-                        Me.picBottomLogo.Image = imgLogo
+                        ReplaceLogo(Me.picBottomLogo, imgLogo)
                         My.Settings.strBottomLogo = .FileName
 
                 End Select
-                ' Stores the full file name, which the next dialog uses as InitialDirectory.
+                ' Stores the full file name; the next dialog opens in its folder.
                 My.Settings.strPicPath = .FileName
             End If
         End With
@@ -669,19 +681,25 @@ Public Class frmProgSet
     Private Sub tsmiDeletePicture_Click(sender As Object, e As EventArgs) Handles tsmiDeletePicture.Click
         Select Case sLogo
             Case "TopLogo"
-                Me.picTopLogo.Image = Nothing
+                ReplaceLogo(Me.picTopLogo, Nothing)
                 My.Settings.strTopLogo = ""
             Case "RightLogo"
-                Me.picRightLogo.Image = Nothing
+                ReplaceLogo(Me.picRightLogo, Nothing)
                 My.Settings.strRightLogo = ""
             Case "LeftLogo"
-                Me.picLeftLogo.Image = Nothing
+                ReplaceLogo(Me.picLeftLogo, Nothing)
                 My.Settings.strLeftLogo = ""
             Case "BottomLogo"
-                Me.picBottomLogo.Image = Nothing
+                ReplaceLogo(Me.picBottomLogo, Nothing)
                 My.Settings.strBottomLogo = ""
 
         End Select
+    End Sub
+
+    Private Sub ReplaceLogo(pic As PictureBox, imgNew As Image)
+        Dim imgOld As Image = pic.Image
+        pic.Image = imgNew
+        If imgOld IsNot Nothing Then imgOld.Dispose()
     End Sub
 
 

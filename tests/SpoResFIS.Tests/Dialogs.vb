@@ -6,12 +6,17 @@ Friend Module Dialogs
 
     Friend Sub AnswerDialog(ByVal button As String, Optional ByVal fileName As String = Nothing)
         Dim timer As New Timer With {.Interval = 100}
+        Dim shown As Diagnostics.Stopwatch = Nothing
         AddHandler timer.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms
                     If f.GetType().Namespace = "SpoResFIS" Then Continue For
                     Dim target = AllControls(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text = button)
                     If target Is Nothing Then Continue For
+                    ' Mono's file dialog makes thumbnails of the folder's pictures on a thread that waits for
+                    ' the dialog's thread; a dialog closed before they are made hangs. A user's choice takes longer.
+                    If shown Is Nothing Then shown = Diagnostics.Stopwatch.StartNew()
+                    If AllControls(f).OfType(Of ComboBox).Any() AndAlso shown.ElapsedMilliseconds < 1000 Then Return
                     timer.Stop()
                     If fileName IsNot Nothing Then AllControls(f).Where(Function(c) c.GetType() Is GetType(ComboBox)).Last().Text = fileName
                     target.PerformClick()
