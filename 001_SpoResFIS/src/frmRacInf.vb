@@ -166,9 +166,9 @@ Public Class frmRacInf
         ' Only "M" and "W" are recognised. Any other stored value, empty included, leaves neither
         ' button picked.
         If Me.txtGen.Text = "M" Then
-            Me.rbtM.Select()
+            Me.rbtM.Checked = True
         ElseIf Me.txtGen.Text = "W" Then
-            Me.rbtL.Select()
+            Me.rbtL.Checked = True
         End If
 
         ' Copied even when empty, so the setting always matches the loaded row.
@@ -227,11 +227,17 @@ Public Class frmRacInf
                                     "numR3I3R, txtR3FToD, numR3FT, txtR3FT, txtR3D, numR3R, " + _
                                     "txtStatus3, numR3Sort, numT1T, txtT1T, txtT1D, numT1R, " + _
                                     "numT2T, txtT2T, txtT2D, numT2R, numT3T, txtT3T, txtT3D, numT3R, " + _
+                                    "numR1I2PT, txtR1I2PT, txtR1I2PD, numR1I2PR, numR1I3PT, txtR1I3PT, txtR1I3PD, numR1I3PR, " + _
+                                    "numR1FPT, txtR1FPT, txtR1FPD, numR1FPR, numR2I2PT, txtR2I2PT, txtR2I2PD, numR2I2PR, " + _
+                                    "numR2I3PT, txtR2I3PT, txtR2I3PD, numR2I3PR, numR2FPT, txtR2FPT, txtR2FPD, numR2FPR, " + _
+                                    "numR3I2PT, txtR3I2PT, txtR3I2PD, numR3I2PR, numR3I3PT, txtR3I3PT, txtR3I3PD, numR3I3PR, " + _
+                                    "numR3FPT, txtR3FPT, txtR3FPD, numR3FPR, " + _
                                     "txtStatusT, txtStatusR FROM tabCom"
 
             Dim SqlDa As OleDbDataAdapter = New OleDbDataAdapter(sqlSel, objConnRAC)
-            ' The tabCom table stays in objDS after this click, and the extract handlers fill the
-            ' same table name.
+            ' The extract handlers fill the same table name into objDS, so a table left by an
+            ' earlier click is removed first.
+            If objDS.Tables.Contains("tabCom") Then objDS.Tables.Remove("tabCom")
             SqlDa.Fill(objDS, "tabCom")
             Dim dt As DataTable = objDS.Tables("tabCom")
             For Each row As DataRow In dt.Rows
@@ -331,6 +337,42 @@ Public Class frmRacInf
                 row("numT3R") = DBNull.Value
                 row("txtStatusT") = "PRE"
                 row("txtStatusR") = ""
+                row("numR1I2PT") = DBNull.Value
+                row("txtR1I2PT") = ""
+                row("txtR1I2PD") = ""
+                row("numR1I2PR") = DBNull.Value
+                row("numR1I3PT") = DBNull.Value
+                row("txtR1I3PT") = ""
+                row("txtR1I3PD") = ""
+                row("numR1I3PR") = DBNull.Value
+                row("numR1FPT") = DBNull.Value
+                row("txtR1FPT") = ""
+                row("txtR1FPD") = ""
+                row("numR1FPR") = DBNull.Value
+                row("numR2I2PT") = DBNull.Value
+                row("txtR2I2PT") = ""
+                row("txtR2I2PD") = ""
+                row("numR2I2PR") = DBNull.Value
+                row("numR2I3PT") = DBNull.Value
+                row("txtR2I3PT") = ""
+                row("txtR2I3PD") = ""
+                row("numR2I3PR") = DBNull.Value
+                row("numR2FPT") = DBNull.Value
+                row("txtR2FPT") = ""
+                row("txtR2FPD") = ""
+                row("numR2FPR") = DBNull.Value
+                row("numR3I2PT") = DBNull.Value
+                row("txtR3I2PT") = ""
+                row("txtR3I2PD") = ""
+                row("numR3I2PR") = DBNull.Value
+                row("numR3I3PT") = DBNull.Value
+                row("txtR3I3PT") = ""
+                row("txtR3I3PD") = ""
+                row("numR3I3PR") = DBNull.Value
+                row("numR3FPT") = DBNull.Value
+                row("txtR3FPT") = ""
+                row("txtR3FPD") = ""
+                row("numR3FPR") = DBNull.Value
             Next
             ' The builder attaches to SqlDa and supplies the UPDATE when Update runs. Each
             ' modified row is written with its own statement.
@@ -339,6 +381,11 @@ Public Class frmRacInf
             SqlDa.Update(dt)
             ' Marks the penalty as not calculated for the cleared results.
             My.Settings.blnPenCalc = False
+            My.Settings.intRun = 1
+            My.Settings.blnPreRun2 = False
+            My.Settings.blnPreRun3 = False
+            My.Settings.blnRun2 = False
+            My.Settings.blnRun3 = False
 
             ' Only the discipline list is unlocked. The gender buttons stay as set at load.
             Me.cboDisc.Enabled = True
@@ -376,6 +423,7 @@ Public Class frmRacInf
                                     "txtT3D, numT3R, txtStatusT, txtStatusR FROM tabCom"
 
             Dim SqlDa As OleDbDataAdapter = New OleDbDataAdapter(sqlSel, objConnRAC)
+            If objDS.Tables.Contains("tabCom") Then objDS.Tables.Remove("tabCom")
             SqlDa.Fill(objDS, "tabCom")
             Dim dt As DataTable = objDS.Tables("tabCom")
             For Each row As DataRow In dt.Rows
@@ -532,6 +580,7 @@ Public Class frmRacInf
                                     "txtStatusT, txtStatusR FROM tabCom"
 
             Dim SqlDa As OleDbDataAdapter = New OleDbDataAdapter(sqlSel, objConnRAC)
+            If objDS.Tables.Contains("tabCom") Then objDS.Tables.Remove("tabCom")
             SqlDa.Fill(objDS, "tabCom")
             Dim dt As DataTable = objDS.Tables("tabCom")
             For Each row As DataRow In dt.Rows

@@ -105,6 +105,18 @@ Public Class RaceTests
         Assert.Equal(DBNull.Value, com("numPtsAct"))
         Assert.Equal("PRE1", com("txtStatus1"))
         Assert.True(info.cboDisc.Enabled)
+
+        ' A second reset in the same visit clears the section times too, and the race goes back to run 1.
+        Execute("UPDATE tabCom SET numR1FT = 59.5, numR1I2PT = 20.5")
+        Settings.intRun = 2
+        Settings.blnRun2 = True
+        AnswerDialog("Yes")
+        info.btnChangeDisc.PerformClick()
+        com = Query("SELECT * FROM tabCom").Rows(0)
+        Assert.Equal(DBNull.Value, com("numR1FT"))
+        Assert.Equal(DBNull.Value, com("numR1I2PT"))
+        Assert.Equal(1, Settings.intRun)
+        Assert.False(Settings.blnRun2)
     End Sub
 
     <Fact>
