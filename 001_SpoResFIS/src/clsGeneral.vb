@@ -33,6 +33,26 @@ Public Class clsGeneral
         frmMain.lblStatusInfo.Text = Text
     End Sub
 
+    ' The list screens' logos: each file is read once into a copy, so the file is not locked and
+    ' every page uses the same bitmap. ReleaseLogos frees them when a list screen closes.
+    Private Shared ReadOnly logoCache As New Dictionary(Of String, Drawing.Bitmap)
+
+    Public Shared Function GetLogo(ByVal sFile As String) As Drawing.Bitmap
+        If Not logoCache.ContainsKey(sFile) Then
+            Using bmpFile As New Drawing.Bitmap(sFile)
+                logoCache(sFile) = New Drawing.Bitmap(bmpFile)
+            End Using
+        End If
+        Return logoCache(sFile)
+    End Function
+
+    Public Shared Sub ReleaseLogos()
+        For Each bmp As Drawing.Bitmap In logoCache.Values
+            bmp.Dispose()
+        Next
+        logoCache.Clear()
+    End Sub
+
     Public Shared Function SearchGridValue(ByVal dtg As DataGridView, ByVal ColumnName As String, ByVal ValueToSearch As String) As Boolean
         Dim Found As Boolean = False
         Dim GridValue As String = ""

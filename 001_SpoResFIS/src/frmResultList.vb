@@ -10,6 +10,10 @@ Public Class frmResultList
         lblFileName.Text = Strings.Left(My.Settings.strFileName, Len(My.Settings.strFileName) - 6)
     End Sub
 
+    Private Sub frmResultList_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        clsGeneral.ReleaseLogos()
+    End Sub
+
     ''' <summary>
     ''' This runs for every page, so all variables and all the database counts below are rebuilt
     ''' each time. Variable names are referenced by the .lst print projects, so renaming one breaks
@@ -51,22 +55,22 @@ Public Class frmResultList
         ' A missing logo file still adds the variable, as an empty string, so the projects can
         ' refer to every logo name without an undefined-variable error.
         If IO.File.Exists(My.Settings.strTopLogo) Then
-            LL.Variables.Add("SpoRes.TopLogo", New Drawing.Bitmap(My.Settings.strTopLogo))
+            LL.Variables.Add("SpoRes.TopLogo", clsGeneral.GetLogo(My.Settings.strTopLogo))
         Else
             LL.Variables.Add("SpoRes.TopLogo", "")
         End If
         If IO.File.Exists(My.Settings.strLeftLogo) Then
-            LL.Variables.Add("SpoRes.LeftLogo", New Drawing.Bitmap(My.Settings.strLeftLogo))
+            LL.Variables.Add("SpoRes.LeftLogo", clsGeneral.GetLogo(My.Settings.strLeftLogo))
         Else
             LL.Variables.Add("SpoRes.LeftLogo", "")
         End If
         If IO.File.Exists(My.Settings.strRightLogo) Then
-            LL.Variables.Add("SpoRes.RightLogo", New Drawing.Bitmap(My.Settings.strRightLogo))
+            LL.Variables.Add("SpoRes.RightLogo", clsGeneral.GetLogo(My.Settings.strRightLogo))
         Else
             LL.Variables.Add("SpoRes.RightLogo", "")
         End If
         If IO.File.Exists(My.Settings.strBottomLogo) Then
-            LL.Variables.Add("SpoRes.BottomLogo", New Drawing.Bitmap(My.Settings.strBottomLogo))
+            LL.Variables.Add("SpoRes.BottomLogo", clsGeneral.GetLogo(My.Settings.strBottomLogo))
         Else
             LL.Variables.Add("SpoRes.BottomLogo", "")
         End If
@@ -663,6 +667,7 @@ Public Class frmResultList
         oraDataTable = clsDB.getDatas(sSQL, oraConnection)
         ds.Tables.Add(oraDataTable)
         ds.Tables(1).TableName = "Race"
+        oraConnection.Close()
 
         Return ds
     End Function
