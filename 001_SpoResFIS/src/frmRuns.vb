@@ -108,14 +108,13 @@ Public Class frmRuns
         'Anhand System.Settings die Runs 1/2/3 ein- bzw. ausstellen
         'Run2
         Select Case My.Settings.blnRun2
-            ' Both branches enable the Run 3 toggle. Only a click that disables Run 2 greys it
-            ' out.
+            ' The Run 3 toggle is enabled only while Run 2 is active, as in the click handler.
             Case Is = False
                 btnR2Active.Text = "Run 2 disabled"
                 btnR2Copy.Enabled = False
                 My.Settings.blnRun2 = False
                 grbRun2.Enabled = False
-                btnR3Active.Enabled = True
+                btnR3Active.Enabled = False
             Case Is = True
                 btnR2Active.Text = "Run 2 activated"
                 btnR2Copy.Enabled = True
@@ -262,8 +261,8 @@ Public Class frmRuns
     End Sub
 
     Private Sub btnR3Copy_Click(sender As Object, e As EventArgs) Handles btnR3Copy.Click
-        ' The Run 3 fields only act as the empty or not-empty test in the Set methods, so no
-        ' summary refresh follows this copy.
+        ' No summary refresh follows this copy; the summary is rebuilt when a Run 1 or Run 2
+        ' field loses focus.
         txtR3SloapName.Text = txtR2SloapName.Text
         txtR3ElevationStart.Text = txtR2ElevationStart.Text
         txtR3ElevationFin.Text = txtR2ElevationFin.Text
@@ -332,8 +331,8 @@ Public Class frmRuns
         If My.Settings.strDisc = "AC" Then
             ' A single-line If with Else If: an empty Run 2 gives Run 1 alone, else an empty Run 3
             ' gives "Run1 - Run2", e.g. "1850" and "1720" become "1850 - 1720". Once Run 3 holds
-            ' text the summary is left as it was.
-            If txtR2SloapName.Text = "" Then txtSloapName.Text = txtR1SloapName.Text Else If txtR3SloapName.Text = "" Then txtSloapName.Text = txtR1SloapName.Text & " - " & txtR2SloapName.Text
+            ' text all three runs are joined the same way.
+            If txtR2SloapName.Text = "" Then txtSloapName.Text = txtR1SloapName.Text Else If txtR3SloapName.Text = "" Then txtSloapName.Text = txtR1SloapName.Text & " - " & txtR2SloapName.Text Else txtSloapName.Text = txtR1SloapName.Text & " - " & txtR2SloapName.Text & " - " & txtR3SloapName.Text
         Else
             txtSloapName.Text = txtR1SloapName.Text
         End If
@@ -341,7 +340,7 @@ Public Class frmRuns
 
     Private Sub SetStaElev()
         If My.Settings.strDisc = "AC" Then
-            If txtR2ElevationStart.Text = "" Then txtStaElev.Text = txtR1ElevationStart.Text Else If txtR3ElevationStart.Text = "" Then txtStaElev.Text = txtR1ElevationStart.Text & " - " & txtR2ElevationStart.Text
+            If txtR2ElevationStart.Text = "" Then txtStaElev.Text = txtR1ElevationStart.Text Else If txtR3ElevationStart.Text = "" Then txtStaElev.Text = txtR1ElevationStart.Text & " - " & txtR2ElevationStart.Text Else txtStaElev.Text = txtR1ElevationStart.Text & " - " & txtR2ElevationStart.Text & " - " & txtR3ElevationStart.Text
         Else
             txtStaElev.Text = txtR1ElevationStart.Text
         End If
@@ -349,7 +348,7 @@ Public Class frmRuns
 
     Private Sub SetFinElev()
         If My.Settings.strDisc = "AC" Then
-            If txtR2ElevationFin.Text = "" Then txtFinElev.Text = txtR1ElevationFin.Text Else If txtR3ElevationFin.Text = "" Then txtFinElev.Text = txtR1ElevationFin.Text & " - " & txtR2ElevationFin.Text
+            If txtR2ElevationFin.Text = "" Then txtFinElev.Text = txtR1ElevationFin.Text Else If txtR3ElevationFin.Text = "" Then txtFinElev.Text = txtR1ElevationFin.Text & " - " & txtR2ElevationFin.Text Else txtFinElev.Text = txtR1ElevationFin.Text & " - " & txtR2ElevationFin.Text & " - " & txtR3ElevationFin.Text
         Else
             txtFinElev.Text = txtR1ElevationFin.Text
         End If
@@ -357,7 +356,7 @@ Public Class frmRuns
 
     Private Sub SetVertDrop()
         If My.Settings.strDisc = "AC" Then
-            If txtR2VertDrop.Text = "" Then txtVertDrop.Text = txtR1VertDrop.Text Else If txtR3VertDrop.Text = "" Then txtVertDrop.Text = txtR1VertDrop.Text & " - " & txtR2VertDrop.Text
+            If txtR2VertDrop.Text = "" Then txtVertDrop.Text = txtR1VertDrop.Text Else If txtR3VertDrop.Text = "" Then txtVertDrop.Text = txtR1VertDrop.Text & " - " & txtR2VertDrop.Text Else txtVertDrop.Text = txtR1VertDrop.Text & " - " & txtR2VertDrop.Text & " - " & txtR3VertDrop.Text
         Else
             txtVertDrop.Text = txtR1VertDrop.Text
         End If
@@ -365,7 +364,7 @@ Public Class frmRuns
 
     Private Sub SetRunLength()
         If My.Settings.strDisc = "AC" Then
-            If txtR2RunLength.Text = "" Then txtRunLength.Text = txtR1RunLength.Text Else If txtR3RunLength.Text = "" Then txtRunLength.Text = txtR1RunLength.Text & " - " & txtR2RunLength.Text
+            If txtR2RunLength.Text = "" Then txtRunLength.Text = txtR1RunLength.Text Else If txtR3RunLength.Text = "" Then txtRunLength.Text = txtR1RunLength.Text & " - " & txtR2RunLength.Text Else txtRunLength.Text = txtR1RunLength.Text & " - " & txtR2RunLength.Text & " - " & txtR3RunLength.Text
         Else
             txtRunLength.Text = txtR1RunLength.Text
         End If
@@ -373,7 +372,7 @@ Public Class frmRuns
 
     Private Sub SetHomologNr()
         If My.Settings.strDisc = "AC" Then
-            If txtR2Homologation.Text = "" Then txtHomologNr.Text = txtR1Homologation.Text Else If txtR3Homologation.Text = "" Then txtHomologNr.Text = txtR1Homologation.Text & " - " & txtR2Homologation.Text
+            If txtR2Homologation.Text = "" Then txtHomologNr.Text = txtR1Homologation.Text Else If txtR3Homologation.Text = "" Then txtHomologNr.Text = txtR1Homologation.Text & " - " & txtR2Homologation.Text Else txtHomologNr.Text = txtR1Homologation.Text & " - " & txtR2Homologation.Text & " - " & txtR3Homologation.Text
         Else
             txtHomologNr.Text = txtR1Homologation.Text
         End If
