@@ -167,6 +167,7 @@ Public Class frmStart
 
                         If IO.File.Exists(sFile) Then
                             If MessageBox.Show("A race with this name is already in existance." & vbNewLine & "Do you want to overwrite the existing race?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
+                                Me.Cursor = Cursors.Default
                                 Exit Sub
                             End If
                         End If
@@ -178,11 +179,11 @@ Public Class frmStart
                         Call frmMain.SaveSysPara()
 
                         System.IO.File.Copy(Application.StartupPath & "\SpoRes.accdb", sPath & "\" & sFile, True)
+                        My.Settings.blnRaceSaved = True
                     End If
                 End With
                 Me.Cursor = Cursors.Default
                 Me.ParentForm.Text = Application.ProductName & " - " & Application.ProductVersion & " - " & My.Settings.strRaceFile
-                My.Settings.blnRaceSaved = True
             Else
                 ' Saves only when the stored folder exists. Otherwise nothing is copied and
                 ' blnRaceSaved keeps its value.
@@ -227,10 +228,10 @@ Public Class frmStart
                 Call frmMain.SaveSysPara()
 
                 System.IO.File.Copy(Application.StartupPath & "\SpoRes.accdb", sPath & "\" & sFile, True)
+                My.Settings.blnRaceSaved = True
             End If
         End With
         Me.ParentForm.Text = Application.ProductName & " - " & Application.ProductVersion & " - " & My.Settings.strRaceFile
-        My.Settings.blnRaceSaved = True
         Me.Cursor = Cursors.Default
     End Sub
 

@@ -153,6 +153,13 @@ Public Class RaceTests
         info.txtRacName1.Text = "Saved Race"
         info.ValidateChildren()
         start = OpenScreen(Of frmStart)(frmMain.enumWindows.Start)
+        ' A cancelled Save (of a race with no file yet) or Save as leaves the race unsaved, so End still asks.
+        Settings.blnRaceSaved = False
+        For Each menu In {start.mnuSave, start.mnuSaveAs}
+            AnswerDialog("Cancel")
+            menu.PerformClick()
+            Assert.False(Settings.blnRaceSaved)
+        Next
         AnswerDialog("Save", file)
         start.mnuSaveAs.PerformClick()
         Assert.True(IO.File.Exists(file))
