@@ -149,7 +149,7 @@ Partial Public Class frmTiming
 
                 ' A missing bib stops before the start list is sent, but the clear, raceinfo and
                 ' activerun sections have already gone out by then.
-                If IsDBNull(drCompetitors("numBIB")) = False Then .WriteElementString("bib", drCompetitors("numBIB")) Else MessageBox.Show("ATTENTION!" & vbCrLf & vbCrLf & "Not all Competitors were drawn!" & vbCrLf & "It's not possible to initialize the race.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : Exit Sub
+                If IsDBNull(drCompetitors("numBIB")) = False Then .WriteElementString("bib", drCompetitors("numBIB")) Else MessageBox.Show("ATTENTION!" & vbCrLf & vbCrLf & "Not all Competitors were drawn!" & vbCrLf & "It's not possible to initialize the race.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : .Close() : drCompetitors.Close() : cDB.Close() : Exit Sub
                 .WriteElementString("lastname", drCompetitors("txtLstName"))
                 .WriteElementString("firstname", drCompetitors("txtFstName"))
                 .WriteElementString("nat", drCompetitors("txtNat"))
@@ -219,6 +219,9 @@ Partial Public Class frmTiming
             .WriteEndElement()
             .Close()
         End With
+
+        drDiscipline.Close()
+        cDB.Close()
 
         Await SendToFIS(sXmlFile)  'Send file to FIS
 
