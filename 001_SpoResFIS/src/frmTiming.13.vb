@@ -20,12 +20,14 @@ Partial Public Class frmTiming
 
         If Not (Me.tcpFIS Is Nothing) Then
             oAccessConnectionSendResultAgain = clsDB.getConn(Application.StartupPath & "\SpoRes.accdb")
+            Dim w As XmlTextWriter = Nothing
+            Try
 
             ' The status column and its value both carry the run number. For iRuns = 2 this
             ' selects rows where txtStatus2 = 'OK2'.
             oDataReaderSendResultAgain = clsDB.getRD("SELECT * FROM tabCom WHERE txtStatus" & Me.iRuns & " = 'OK" & Me.iRuns & "'", oAccessConnectionSendResultAgain, False)
 
-            Dim w As XmlTextWriter = Me.GetLivetimingSection
+            w = Me.GetLivetimingSection
             With w
                 .WriteStartElement("raceevent")
                 Do While oDataReaderSendResultAgain.Read()
@@ -79,7 +81,10 @@ Partial Public Class frmTiming
             ' its own errors.
             Await SendToFIS(Me.sXmlFile)
 
-            oAccessConnectionSendResultAgain.Close()
+            Finally
+                If w IsNot Nothing Then w.Close()
+                oAccessConnectionSendResultAgain.Close()
+            End Try
         Else
             MessageBox.Show("The FIS-Host is not connected!", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
