@@ -109,14 +109,15 @@ Partial Public Class frmTiming
         ' no initialization. Partial lines build up here across chunks.
         sReadBuffer1 = sReadBuffer1 & s
         Pos = InStr(sReadBuffer1, vbCr)
-        If Pos > 0 Then
+        Do While Pos > 0
             ' InStr is 1-based, so Pos is the length up to and including the carriage return. For
             ' example, "AB1" & vbCr & "XY" gives Pos 4, passes "AB1" & vbCr on and leaves "XY" in
             ' the buffer.
             sR = Strings.Left(sReadBuffer1, Pos)
             ProcessPort(sR, "1")
             sReadBuffer1 = Strings.Right(sReadBuffer1, Len(sReadBuffer1) - Pos)
-        End If
+            Pos = InStr(sReadBuffer1, vbCr)
+        Loop
     End Sub
 #End Region
 
@@ -132,11 +133,12 @@ Partial Public Class frmTiming
         ' carriage return.
         sReadBuffer2 = sReadBuffer2 & s
         Pos = InStr(sReadBuffer2, vbCr)
-        If Pos > 0 Then
+        Do While Pos > 0
             sR = Strings.Left(sReadBuffer2, Pos)
             ProcessPort(sR, "2")
             sReadBuffer2 = Strings.Right(sReadBuffer2, Len(sReadBuffer2) - Pos)
-        End If
+            Pos = InStr(sReadBuffer2, vbCr)
+        Loop
     End Sub
 #End Region
 
