@@ -24,8 +24,11 @@ Partial Public Class frmTiming
 
         connRAC.Open()
         ' ds must already exist here. Fill into a Nothing dataset throws.
-        da.Fill(ds, "tabCom")
-        connRAC.Close()
+        Try
+            da.Fill(ds, "tabCom")
+        Finally
+            connRAC.Close()
+        End Try
 
         cb = New OleDbCommandBuilder(da)
 
