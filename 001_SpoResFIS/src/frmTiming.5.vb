@@ -6,7 +6,7 @@ Partial Public Class frmTiming
     Inherits System.Windows.Forms.Form
 
     Private Sub dgvStartlist_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvStartlist.CellDoubleClick
-        If e.RowIndex < 0 Then Exit Sub ' click on the column header
+        If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub ' click on the column header
         ' Only the status column of the current run (iRuns) opens the menu; status cells of other
         ' runs do nothing.
         If dgvStartlist.Rows(e.RowIndex).Cells(e.ColumnIndex).OwningColumn.Name = "txtStatus" & iRuns Then
@@ -19,7 +19,7 @@ Partial Public Class frmTiming
         End If
     End Sub
     Private Sub dgvCurrent_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvCurrent.CellDoubleClick
-        If e.RowIndex < 0 Then Exit Sub ' click on the column header
+        If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub ' click on the column header
         If dgvCurrent.Rows(e.RowIndex).Cells(e.ColumnIndex).OwningColumn.Name = "txtStatus" & iRuns Then
             cmsTiming.Show(MousePosition.X, MousePosition.Y)
             Dim t As DataTable = ds.Tables("tabCom")
@@ -27,7 +27,7 @@ Partial Public Class frmTiming
         End If
     End Sub
     Private Sub dgvFinished_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvFinished.CellDoubleClick
-        If e.RowIndex < 0 Then Exit Sub ' click on the column header
+        If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub ' click on the column header
         If dgvFinished.Rows(e.RowIndex).Cells(e.ColumnIndex).OwningColumn.Name = "txtStatus" & iRuns Then
             cmsTiming.Show(MousePosition.X, MousePosition.Y)
             Dim t As DataTable = ds.Tables("tabCom")
