@@ -206,6 +206,7 @@ Partial Public Class frmTiming
             Case 1
                 MessageBox.Show("DNQ1 not possible!", "SpoResFIS",
                                 MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
             Case 2
                 rwStatus(0)("txtStatusT") = "DNQ2"
                 rwStatus(0)("txtStatus2") = "DNQ2"
