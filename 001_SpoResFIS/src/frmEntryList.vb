@@ -12,6 +12,10 @@ Public Class frmEntryList
         lblFileName.Text = Strings.Left(My.Settings.strFileName, Len(My.Settings.strFileName) - 6)
     End Sub
 
+    Private Sub frmEntryList_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        clsGeneral.ReleaseLogos()
+    End Sub
+
     ''' <summary>
     ''' Runs for each new page, so all variables are added again every time. The race columns are
     ''' read from the database on every call.
@@ -34,25 +38,25 @@ Public Class frmEntryList
             ' A missing logo file still defines the variable, as an empty string, so layouts that
             ' use it keep working.
             If File.Exists(My.Settings.strTopLogo) Then
-                LL.Variables.Add("SpoRes.TopLogo", New Bitmap(My.Settings.strTopLogo))
+                LL.Variables.Add("SpoRes.TopLogo", clsGeneral.GetLogo(My.Settings.strTopLogo))
             Else
                 LL.Variables.Add("SpoRes.TopLogo", "")
             End If
 
             If File.Exists(My.Settings.strLeftLogo) Then
-                LL.Variables.Add("SpoRes.LeftLogo", New Bitmap(My.Settings.strLeftLogo))
+                LL.Variables.Add("SpoRes.LeftLogo", clsGeneral.GetLogo(My.Settings.strLeftLogo))
             Else
                 LL.Variables.Add("SpoRes.LeftLogo", "")
             End If
 
             If File.Exists(My.Settings.strRightLogo) Then
-                LL.Variables.Add("SpoRes.RightLogo", New Bitmap(My.Settings.strRightLogo))
+                LL.Variables.Add("SpoRes.RightLogo", clsGeneral.GetLogo(My.Settings.strRightLogo))
             Else
                 LL.Variables.Add("SpoRes.RightLogo", "")
             End If
 
             If File.Exists(My.Settings.strBottomLogo) Then
-                LL.Variables.Add("SpoRes.BottomLogo", New Bitmap(My.Settings.strBottomLogo))
+                LL.Variables.Add("SpoRes.BottomLogo", clsGeneral.GetLogo(My.Settings.strBottomLogo))
             Else
                 LL.Variables.Add("SpoRes.BottomLogo", "")
             End If

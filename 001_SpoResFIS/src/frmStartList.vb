@@ -14,6 +14,10 @@ Public Class frmStartList
         lblFileName.Text = Strings.Left(My.Settings.strFileName, Len(My.Settings.strFileName) - 6)
     End Sub
 
+    Private Sub frmStartList_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        clsGeneral.ReleaseLogos()
+    End Sub
+
     ''' <summary>
     ''' Raised for each new page, so every variable below and all the database reads are repeated
     ''' per page. A setting added here reaches every project this form prints.
@@ -35,7 +39,7 @@ Public Class frmStartList
 
 
         If IO.File.Exists(My.Settings.strTopLogo) Then
-            LL.Variables.Add("SpoRes.TopLogo", New System.Drawing.Bitmap(My.Settings.strTopLogo))
+            LL.Variables.Add("SpoRes.TopLogo", clsGeneral.GetLogo(My.Settings.strTopLogo))
         Else
             ' An empty string keeps the variable defined when the logo file is missing, so the
             ' layout can still reference it.
@@ -43,19 +47,19 @@ Public Class frmStartList
         End If
 
         If IO.File.Exists(My.Settings.strLeftLogo) Then
-            LL.Variables.Add("SpoRes.LeftLogo", New System.Drawing.Bitmap(My.Settings.strLeftLogo))
+            LL.Variables.Add("SpoRes.LeftLogo", clsGeneral.GetLogo(My.Settings.strLeftLogo))
         Else
             LL.Variables.Add("SpoRes.LeftLogo", "")
         End If
 
         If IO.File.Exists(My.Settings.strRightLogo) Then
-            LL.Variables.Add("SpoRes.RightLogo", New System.Drawing.Bitmap(My.Settings.strRightLogo))
+            LL.Variables.Add("SpoRes.RightLogo", clsGeneral.GetLogo(My.Settings.strRightLogo))
         Else
             LL.Variables.Add("SpoRes.RightLogo", "")
         End If
 
         If IO.File.Exists(My.Settings.strBottomLogo) Then
-            LL.Variables.Add("SpoRes.BottomLogo", New System.Drawing.Bitmap(My.Settings.strBottomLogo))
+            LL.Variables.Add("SpoRes.BottomLogo", clsGeneral.GetLogo(My.Settings.strBottomLogo))
         Else
             LL.Variables.Add("SpoRes.BottomLogo", "")
         End If
@@ -338,6 +342,7 @@ Public Class frmStartList
 
         dtsource.Tables.Add(dt)
         dtsource.Tables(1).TableName = "Race"
+        conn.Close()
 
         Return dtsource
     End Function
