@@ -4,7 +4,7 @@ Imports System.IO
 
 Public Class frmEntryList
 
-    Private Sub frmProgSet_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmEntryList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblTitel.Text = lblTitel.Text & "   " & My.Settings.strDisc
         ' Strips the last six characters of the stored file name. For example, a 14-character name
         ' keeps its first 8. A name shorter than six characters gives a negative length, which
