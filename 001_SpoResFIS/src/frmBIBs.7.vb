@@ -22,8 +22,7 @@ Partial Public Class frmBIBs
             ordDraw = clsDB.getRD("SELECT * FROM tabCom", connDraw, False)
 
             ' Start a new XML object
-            Dim xmlTWBIBs As XmlTextWriter = GetLivetimingSection()
-            Dim xmlWBIBs As XmlTextWriter = xmlTWBIBs
+            Dim xmlWBIBs As XmlTextWriter = GetLivetimingSection()
             xmlWBIBs.WriteStartElement("raceevent")
 
             ' Insert XML nodes with command parameters based on the BIB table
@@ -73,8 +72,7 @@ Partial Public Class frmBIBs
             ordDraw = clsDB.getRD("SELECT * FROM tabCom", connDraw, False)
 
             ' Start a new XML object
-            Dim xmlTWBIBs As XmlTextWriter = GetLivetimingSection()
-            Dim xmlWBIBs As XmlTextWriter = xmlTWBIBs
+            Dim xmlWBIBs As XmlTextWriter = GetLivetimingSection()
             xmlWBIBs.WriteStartElement("raceevent")
 
             ' Adds the current row to the selection, so the current row is sent even when no rows
@@ -116,8 +114,7 @@ Partial Public Class frmBIBs
     Private Async Sub btnSendDrawAvailable_Click(sender As Object, e As EventArgs) Handles btnSendDrawAvailable.Click
 
         ' Start a new XML object
-        Dim xmlTWBIBs As XmlTextWriter = GetLivetimingSection()
-        Dim xmlWBIBs As XmlTextWriter = xmlTWBIBs
+        Dim xmlWBIBs As XmlTextWriter = GetLivetimingSection()
         xmlWBIBs.WriteStartElement("command")
 
         ' Insert XML node with the command
@@ -145,8 +142,7 @@ Partial Public Class frmBIBs
         Dim sDate As Date = My.Settings.datDate
 
         ' Start a new XML object
-        Dim xmlTWBIBs As XmlTextWriter = GetLivetimingSection()
-        Dim xmlWBIBs As XmlTextWriter = xmlTWBIBs
+        Dim xmlWBIBs As XmlTextWriter = GetLivetimingSection()
         xmlWBIBs.WriteStartElement("scheduled")
         xmlWBIBs.WriteAttributeString("runno", "" & My.Settings.intRun & "")
         ' Date parts are written without padding: 5 March gives month 3 and day 5.
@@ -171,8 +167,7 @@ Partial Public Class frmBIBs
     Private Async Sub SendFisMessage(ByVal sMessage As String)
 
         ' Start a new XML object
-        Dim xmlTWBIBs As XmlTextWriter = GetLivetimingSection()
-        Dim xmlWBIBs As XmlTextWriter = xmlTWBIBs
+        Dim xmlWBIBs As XmlTextWriter = GetLivetimingSection()
         xmlWBIBs.WriteStartElement("message")
         ' The message is written as element text, so the writer escapes characters such as < and
         ' &.
