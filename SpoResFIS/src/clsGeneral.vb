@@ -73,7 +73,7 @@ Public Class clsGeneral
                     If row.IsNewRow Then
                         Exit For
                     End If
-                    GridValue = row.Cells(ColumnName).Value.ToString.Trim.ToLower
+                    GridValue = Convert.ToString(row.Cells(ColumnName).Value).Trim.ToLower
                     If GridValue = SearchValue Then
                         Found = True
                         Exit For
