@@ -30,6 +30,12 @@ Public Class valdaLio
     Try
       If Not (tcpListener Is Nothing) Then tcpListener.Stop()
       If Not (thrdListener Is Nothing) Then thrdListener.Join()
+      ' The connected clients are closed too, each once what is queued for it has gone out.
+      SyncLock Clients
+        For Each client As valdaLioClient In Clients
+          client.Close()
+        Next
+      End SyncLock
       RaiseEvent ServerOn(Me, False)
     Catch ex As Exception
     End Try
@@ -42,7 +48,9 @@ Public Class valdaLio
         Dim client As New valdaLioClient(Me, tcpClient)
         AddHandler client.Disconnected, New valdaLioClient.DisconnectedEventHandler(AddressOf OnClientDisconnected)
         AddHandler client.ClientInfoReceived, New valdaLioClient.ClientInfoReceivedEventHandler(AddressOf OnClientInfoReceived)
-        Clients.Add(client)
+        SyncLock Clients
+          Clients.Add(client)
+        End SyncLock
         ' Reading starts once the client is attached and listed, so its name line is not missed.
         client.StartReceiving()
       Loop
@@ -54,7 +62,9 @@ Public Class valdaLio
   End Sub
 
   Private Sub OnClientDisconnected(ByVal client As valdaLioClient)
-    If Clients.Contains(client) Then Clients.Remove(client)
+    SyncLock Clients
+      If Clients.Contains(client) Then Clients.Remove(client)
+    End SyncLock
     RaiseEvent ClientsChanged(Me, Me.ConnectedClientsCount, client.ClientInfo)
   End Sub
 
@@ -78,36 +88,44 @@ Public Class valdaLio
     Get
       Dim i As Integer = 1
       Dim sIp As String = ""
-      For Each client As valdaLioClient In Clients
-        sIp &= i & ": " & client.ClientInfo & vbCrLf
-        i = i + 1
-      Next
+      SyncLock Clients
+        For Each client As valdaLioClient In Clients
+          sIp &= i & ": " & client.ClientInfo & vbCrLf
+          i = i + 1
+        Next
+      End SyncLock
       Return sIp
     End Get
   End Property
   Public ReadOnly Property ConnectedClientsCount() As Integer
     Get
-      Return Clients.Count
+      SyncLock Clients
+        Return Clients.Count
+      End SyncLock
     End Get
   End Property
   Public Async Sub SendCommandToAll(ByVal sMessage As String)
     Try
-      For Each client As valdaLioClient In Clients
-        client.SendCommand(sMessage)
-      Next
+      SyncLock Clients
+        For Each client As valdaLioClient In Clients
+          client.SendCommand(sMessage)
+        Next
+      End SyncLock
     Catch ex As Exception
     End Try
   End Sub
   Public Async Sub SendCommandToOne(ByVal sMessage As String, ByVal sClientInfo As String)
     Try
-      For Each client As valdaLioClient In Clients
-        If client.ClientInfo = sClientInfo Then
-          Try
-            client.SendCommand(sMessage)
-          Catch ex As Exception
-          End Try
-        End If
-      Next
+      SyncLock Clients
+        For Each client As valdaLioClient In Clients
+          If client.ClientInfo = sClientInfo Then
+            Try
+              client.SendCommand(sMessage)
+            Catch ex As Exception
+            End Try
+          End If
+        Next
+      End SyncLock
     Catch ex As Exception
     End Try
   End Sub
@@ -154,12 +172,18 @@ Public Class valdaLioClient
     OnDisconnected()
   End Sub
 
+  ''' <summary>Ends the connection once what is queued for it has gone out.</summary>
+  Public Sub Close()
+    blnClosing = True
+  End Sub
+
   Public Sub OnDisconnected()
     RaiseEvent Disconnected(Me)
   End Sub
 
   ' Filled by the server's threads and emptied by the sending thread, so it must be thread-safe.
   Dim sendBuffer As New System.Collections.Concurrent.ConcurrentQueue(Of String)()
+  Private blnClosing As Boolean
 
   Public Sub SendCommand(ByVal command As String)
     sendBuffer.Enqueue(command)
@@ -180,9 +204,11 @@ Public Class valdaLioClient
       If sendBuffer.TryDequeue(sMsg) Then
         Me.SendCommandTask(sMsg)
         Program.WriteLog("Tcp Send" & vbTab & sMsg)
+      ElseIf blnClosing Then
+        Disconnect()
       End If
       System.Threading.Thread.Sleep(1)
-    Loop
+    Loop Until tcpClient.Client Is Nothing
   End Sub
 
   Private Sub OnReceiveThread()

@@ -201,9 +201,12 @@ Public Class TimingTests
                 FisHost.Pump(Function() readTask.IsCompleted)
                 Assert.Equal("\IT;4;30.50;-0.70;1;I1", lines.Last())
                 DoubleClick(timing.lblPort1)
+                ' Closing the connection tells the display, then ends its connection.
+                timing.mnuConnectionClose.PerformClick()
+                Assert.Equal("\NoSrv", reader.ReadLine())
+                Assert.Null(reader.ReadLine())
             End Using
             FisHost.Pump(Function() timing.mnuInfoSystem.Text = "Info System (0)")
-            timing.mnuConnectionClose.PerformClick()
         End Using
     End Sub
 
