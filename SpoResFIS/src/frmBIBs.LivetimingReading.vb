@@ -14,7 +14,7 @@ Partial Public Class frmBIBs
         ' A VB array bound is the last index, so this buffer holds ReceiveBufferSize + 1 bytes.
         Dim buffer(tcpFIS.ReceiveBufferSize) As Byte
         Dim iBytesRead As Integer
-        Dim sRecvd As String
+        Dim sRecvd As String = ""
         Try
             While fisStream.CanRead
                 iBytesRead = Await fisStream.ReadAsync(buffer, 0, buffer.Length)
@@ -24,24 +24,27 @@ Partial Public Class frmBIBs
                     StopConnection()
                     Exit While
                 End If
-                sRecvd = System.Text.Encoding.UTF8.GetString(buffer, 0, iBytesRead)
+                sRecvd &= System.Text.Encoding.UTF8.GetString(buffer, 0, iBytesRead)
 
-                ' A reply that is not XML or has no sequence attribute is ignored here, and
-                ' reading goes on.
-                Try
-                    Dim doc As XDocument = XDocument.Parse(sRecvd)
-                    Dim iSequence As Int32 = DirectCast(doc.FirstNode, XElement).Attribute("sequence")
-                    For Each pack In fisPackets
-                        ' Only the first packet with a matching sequence is marked acknowledged.
-                        If pack.SequenceNumber = iSequence Then
-                            pack.Acknowledged = True
-                            Exit For
-                        End If
-                    Next
+                ' Each whole reply read so far is taken in turn. A reply that has no sequence
+                ' attribute is ignored here, and reading goes on.
+                Dim doc As XDocument = FisPacket.TakeReply(sRecvd)
+                While doc IsNot Nothing
+                    Try
+                        Dim iSequence As Int32 = DirectCast(doc.FirstNode, XElement).Attribute("sequence")
+                        For Each pack In fisPackets
+                            ' Only the first packet with a matching sequence is marked acknowledged.
+                            If pack.SequenceNumber = iSequence Then
+                                pack.Acknowledged = True
+                                Exit For
+                            End If
+                        Next
 
-                Catch ex As Exception
+                    Catch ex As Exception
 
-                End Try
+                    End Try
+                    doc = FisPacket.TakeReply(sRecvd)
+                End While
 
             End While
         Catch ex As Exception

@@ -386,6 +386,7 @@ Partial Public Class frmTiming
 	Private Async Sub StartReading()
 		' VB array bounds are inclusive, so the buffer holds ReceiveBufferSize + 1 bytes.
 		Dim buffer As Byte() = New Byte(tcpFIS.ReceiveBufferSize) {}
+		Dim fisAnswer As String = ""
 		Try
 			While fisStream.CanRead
 				Dim read As Integer = Await fisStream.ReadAsync(buffer, 0, buffer.Length)
@@ -395,26 +396,28 @@ Partial Public Class frmTiming
 					StopConnection()
 					Exit While
 				End If
-				' Each read is treated as one whole XML reply. A read that does not parse, or
-				' lacks a sequence attribute, is skipped by the inner Catch and the loop keeps
-				' listening.
-				Dim fisAnswer As String = System.Text.Encoding.UTF8.GetString(buffer, 0, read)
+				' Each whole XML reply read so far is taken in turn. A reply that lacks a sequence
+				' attribute is skipped by the inner Catch and the loop keeps listening.
+				fisAnswer &= System.Text.Encoding.UTF8.GetString(buffer, 0, read)
 
-				Try
-					Dim xml As XDocument = XDocument.Parse(fisAnswer)
-					' The reply's root "sequence" attribute is matched against sent packets. Only
-					' the first packet with that number is marked acknowledged.
-					Dim sequence = CInt(DirectCast(xml.FirstNode, XElement).Attribute("sequence"))
-					For Each fisPacket In fisPackets
-						If fisPacket.SequenceNumber = sequence Then
-							fisPacket.Acknowledged = True
-							Exit For
-						End If
-					Next
-					UpdateFisPacketStatus()
-				Catch ex As Exception
-					'keep listening
-				End Try
+				Dim xml As XDocument = FisPacket.TakeReply(fisAnswer)
+				While xml IsNot Nothing
+					Try
+						' The reply's root "sequence" attribute is matched against sent packets. Only
+						' the first packet with that number is marked acknowledged.
+						Dim sequence = CInt(DirectCast(xml.FirstNode, XElement).Attribute("sequence"))
+						For Each fisPacket In fisPackets
+							If fisPacket.SequenceNumber = sequence Then
+								fisPacket.Acknowledged = True
+								Exit For
+							End If
+						Next
+						UpdateFisPacketStatus()
+					Catch ex As Exception
+						'keep listening
+					End Try
+					xml = FisPacket.TakeReply(fisAnswer)
+				End While
 			End While
 		Catch ex As Exception
 			StopConnection()

@@ -44,8 +44,6 @@ Module FisLiveTimingHost
                     Dim ack As Byte() = Encoding.UTF8.GetBytes("<ack sequence=""" & sequence & """ />")
                     stream.Write(ack, 0, ack.Length)
                     Console.WriteLine("acknowledged " & sequence)
-                    ' The program reads one answer per read, so the answers go out one at a time.
-                    Thread.Sleep(50)
                     position = pending.IndexOf(EndTag)
                 End While
             Loop

@@ -163,6 +163,16 @@ Public Class BibTests
         Dim bibs = OpenScreen(Of frmBIBs)(frmMain.enumWindows.BIBs)
         bibs.txtLimit1.Text = "2"
         bibs.btnPrepareFIS.PerformClick()
+        ' Answers that come two in one read, or cut over two reads, are each taken.
+        Using host = FisHost.Accept(AddressOf bibs.btnFisConnOpen.PerformClick)
+            FisHost.Pump(Function() bibs.btnInitialDraw.Enabled)
+            Dim packets = Field(Of List(Of FisPacket))(bibs, "fisPackets")
+            bibs.btnSendMessage.PerformClick()
+            FisHost.Pump(Function() packets.Count = 1)
+            bibs.btnSendMessage.PerformClick()
+            FisHost.AnswerInPieces(host, packets)
+        End Using
+        FisHost.Pump(Function() Not bibs.btnInitialDraw.Enabled)
         Using host As New FisHost()
             bibs.btnFisConnOpen.PerformClick()
             FisHost.Pump(Function() bibs.btnInitialDraw.Enabled)
@@ -171,7 +181,7 @@ Public Class BibTests
 
             AnswerDialog("OK")
             bibs.btnInitialDraw.PerformClick()
-            FisHost.Pump(Function() packets.Count = 5 AndAlso packets.All(Function(p) p.Acknowledged))
+            FisHost.Pump(Function() packets.Count = 7 AndAlso packets.All(Function(p) p.Acknowledged))
             bibs.dgvBIBs.CurrentCell = bibs.dgvBIBs.Rows(0).Cells("numBIB")
             bibs.btnDrawFIS.PerformClick()
             For Each button In {bibs.btnDrawConfirmed, bibs.btnSendDrawAuto, bibs.btnSendDrawSelection, bibs.btnSendDrawAvailable, bibs.btnSendScheduled}
@@ -180,7 +190,7 @@ Public Class BibTests
             Next
             bibs.txtMessage.Text = "Start delayed"
             bibs.btnSendMessage.PerformClick()
-            FisHost.Pump(Function() packets.Count = 11 AndAlso packets.All(Function(p) p.Acknowledged))
+            FisHost.Pump(Function() packets.Count = 13 AndAlso packets.All(Function(p) p.Acknowledged))
             Assert.Equal("1 - OK", packets(0).ToString())
             Assert.Contains(host.Lines, Function(l) l.Contains("<text>Start delayed</text>"))
             Assert.Contains(host.Lines, Function(l) l.Contains("<drawbib fiscode=""500002"">"))

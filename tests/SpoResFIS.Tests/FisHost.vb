@@ -50,6 +50,38 @@ Friend NotInheritable Class FisHost
         Assert.True(condition())
     End Sub
 
+    ''' <summary>
+    ''' Takes the connection that connect makes, in the host's place on a port of this machine; the test
+    ''' then writes the host's answers itself.
+    ''' </summary>
+    Friend Shared Function Accept(ByVal connect As Action) As TcpClient
+        Dim listener As New TcpListener(IPAddress.IPv6Any, 0)
+        listener.Server.DualMode = True
+        listener.Start()
+        SpoResFIS.My.MySettings.Default.strFisLivetimingHost = "localhost"
+        SpoResFIS.My.MySettings.Default.strFisLivetimingPort = CStr(CType(listener.LocalEndpoint, IPEndPoint).Port)
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Dim accepting = listener.AcceptTcpClientAsync()
+        connect()
+        Pump(Function() accepting.IsCompleted)
+        listener.Stop()
+        Return accepting.Result
+    End Function
+
+    ''' <summary>Answers the two packets not yet acknowledged in two writes, the first ending inside the second answer.</summary>
+    Friend Shared Sub AnswerInPieces(ByVal host As TcpClient, ByVal packets As List(Of SpoResFIS.FisPacket))
+        Pump(Function() packets.Where(Function(p) Not p.Acknowledged).Count() = 2)
+        Dim answers = Text.Encoding.UTF8.GetBytes(String.Concat(packets.Where(Function(p) Not p.Acknowledged).Select(Function(p) "<ack sequence=""" & p.SequenceNumber & """ />")))
+        host.GetStream().Write(answers, 0, answers.Length - 5)
+        Dim until = DateTime.Now.AddMilliseconds(300)
+        While DateTime.Now < until
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+        host.GetStream().Write(answers, answers.Length - 5, 5)
+        Pump(Function() packets.All(Function(p) p.Acknowledged))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         host.Kill()
     End Sub

@@ -237,6 +237,17 @@ Public Class TimingTests
                 "UPDATE tabCom SET txtStatus1 = 'OK1', txtStatusT = 'OK1', numR1FT = 61.25, txtR1FT = '1:01.25', numT1T = 61.25, txtT1T = '1:01.25', numT1R = 1 WHERE txtLstName = 'ROSSI'",
                 "UPDATE tabCom SET txtStatus1 = 'DNF1', txtStatusT = 'DNF1' WHERE txtLstName = 'DUPONT'")
         timing = OpenScreen(Of frmTiming)(frmMain.enumWindows.Timing)
+        ' Answers that come two in one read, or cut over two reads, are each taken.
+        Using host = FisHost.Accept(AddressOf timing.btnFisConnOpen.PerformClick)
+            FisHost.Pump(Function() timing.btnFisConnOpen.Text = "close connection")
+            Dim packets = Field(Of List(Of FisPacket))(timing, "fisPackets")
+            timing.btnSendFisMessage.PerformClick()
+            FisHost.Pump(Function() packets.Count = 1)
+            timing.btnSendFisMessage.PerformClick()
+            FisHost.AnswerInPieces(host, packets)
+            Assert.EndsWith(" - OK", timing.lblFisPackets.Items(1).ToString())
+        End Using
+        FisHost.Pump(Function() timing.btnFisConnOpen.Text = "open connection")
         Using host As New FisHost()
             timing.btnFisConnOpen.PerformClick()
             FisHost.Pump(Function() timing.btnFisConnOpen.Text = "close connection")
