@@ -474,12 +474,13 @@ Partial Public Class frmBIBs
     End Function
 
     ''' <summary>
-    ''' The value of the cell just edited is copied into numR1N and the row is marked PRE1, the same
-    ''' pairing the draw sets.
+    ''' A BIB just edited is copied into numR1N and the row is marked PRE1, the same pairing the
+    ''' draw sets. An edit of another column changes neither.
     ''' </summary>
     Private Sub dgvBIBs_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgvBIBs.CellEndEdit
         Dim intCurRow As Integer
 
+        If dgvBIBs.Columns(e.ColumnIndex).Name <> "numBIB" Then Exit Sub
         intCurRow = dgvBIBs.CurrentRow.Index
         With dgvBIBs
             .Rows(intCurRow).Cells("numR1N").Value = .CurrentCell.Value
@@ -554,6 +555,17 @@ Partial Public Class frmBIBs
         Dim selRow As DataGridViewRow
         Dim datCom As DataTable
         Dim datRowColl() As DataRow
+
+        If Not IsNumeric(txtBIB.Text) Then
+            MessageBox.Show("This is not a correct BIB-number!", "Attention", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtBIB.Select()
+            Exit Sub
+        End If
+        If cboName.SelectedValue Is Nothing Then
+            MessageBox.Show("Incorrect ID", "SpoResFIS", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            cboName.Select()
+            Exit Sub
+        End If
 
         For Each selRow In dgvBIBs.Rows
             If SearchGridValue(dgvBIBs, "numBIB", txtBIB.Text) = True Then

@@ -79,6 +79,17 @@ Public Class BibTests
         AnswerDialog("OK")
         bibs.btnOK.PerformClick()
         Assert.Equal("7", bibs.txtBIB.Text)
+        ' A BIB that is not a number, or one without a competitor, is refused.
+        bibs.txtBIB.Text = "x"
+        bibs.cboName.SelectedValue = CLng(Query("SELECT CompID FROM tabCom WHERE txtLstName = 'DUPONT'").Rows(0)(0))
+        AnswerDialog("OK")
+        bibs.btnOK.PerformClick()
+        Assert.Equal("x", bibs.txtBIB.Text)
+        bibs.txtBIB.Text = "9"
+        bibs.cboName.SelectedIndex = -1
+        AnswerDialog("OK")
+        bibs.btnOK.PerformClick()
+        Assert.Equal("9", bibs.txtBIB.Text)
 
         Main.ShowWindow(frmMain.enumWindows.Start)
         Dim com = Query("SELECT * FROM tabCom WHERE numBIB IS NOT NULL")
@@ -89,6 +100,11 @@ Public Class BibTests
                 "UPDATE tabCom SET numBIB = 4, numR1N = 4 WHERE txtLstName = 'DUPONT'")
         bibs = OpenScreen(Of frmBIBs)(frmMain.enumWindows.BIBs)
         Dim row = Function(name As String) bibs.dgvBIBs.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Name").Value).StartsWith(name))
+        ' An edit of another column, the draw order, leaves the start number as it was.
+        bibs.dgvBIBs.CurrentCell = row("HUBER").Cells("numDrawOrder")
+        bibs.dgvBIBs.BeginEdit(True)
+        bibs.dgvBIBs.EditingControl.Text = "5"
+        Assert.True(bibs.dgvBIBs.EndEdit())
         ' A BIB refused as taken leaves the start number as it was.
         bibs.dgvBIBs.CurrentCell = row("DUPONT").Cells("numBIB")
         AnswerDialog("OK")
