@@ -127,42 +127,40 @@ Public Class frmStartList
         dt = clsDB.getDatas(sSQL, conn)
         LL.Variables.Add("SpoRes.Competitors.NatCount", dt.Rows.Count)
 
-        ' These are counts of distinct nations that have the status, not counts of competitors.
-        ' For example, three DNS1 racers from two nations give 2. The same holds for every status
-        ' count below.
-        sSQL = "SELECT DISTINCT txtNat FROM tabCom WHERE txtStatusT = 'NPS1'"
+        ' Each count is the number of competitors with that status.
+        sSQL = "SELECT * FROM tabCom WHERE txtStatusT = 'NPS1'"
         dt = clsDB.getDatas(sSQL, conn)
         LL.Variables.Add("SpoRes.Competitors.NPS1", dt.Rows.Count)
 
-        sSQL = "SELECT DISTINCT txtNat FROM tabCom WHERE txtStatusT = 'DNS1'"
+        sSQL = "SELECT * FROM tabCom WHERE txtStatusT = 'DNS1'"
         dt = clsDB.getDatas(sSQL, conn)
         LL.Variables.Add("SpoRes.Competitors.DNS1", dt.Rows.Count)
 
-        sSQL = "SELECT DISTINCT txtNat FROM tabCom WHERE txtStatusT = 'DNF1'"
+        sSQL = "SELECT * FROM tabCom WHERE txtStatusT = 'DNF1'"
         dt = clsDB.getDatas(sSQL, conn)
         LL.Variables.Add("SpoRes.Competitors.DNF1", dt.Rows.Count)
 
-        sSQL = "SELECT DISTINCT txtNat FROM tabCom WHERE txtStatusT = 'DSQ1'"
+        sSQL = "SELECT * FROM tabCom WHERE txtStatusT = 'DSQ1'"
         dt = clsDB.getDatas(sSQL, conn)
         LL.Variables.Add("SpoRes.Competitors.DSQ1", dt.Rows.Count)
 
-        sSQL = "SELECT DISTINCT txtNat FROM tabCom WHERE txtStatusT = 'DNQ2'"
+        sSQL = "SELECT * FROM tabCom WHERE txtStatusT = 'DNQ2'"
         dt = clsDB.getDatas(sSQL, conn)
         LL.Variables.Add("SpoRes.Competitors.DNQ2", dt.Rows.Count)
 
-        sSQL = "SELECT DISTINCT txtNat FROM tabCom WHERE txtStatusT = 'NPS2'"
+        sSQL = "SELECT * FROM tabCom WHERE txtStatusT = 'NPS2'"
         dt = clsDB.getDatas(sSQL, conn)
         LL.Variables.Add("SpoRes.Competitors.NPS2", dt.Rows.Count)
 
-        sSQL = "SELECT DISTINCT txtNat FROM tabCom WHERE txtStatusT = 'DNS2'"
+        sSQL = "SELECT * FROM tabCom WHERE txtStatusT = 'DNS2'"
         dt = clsDB.getDatas(sSQL, conn)
         LL.Variables.Add("SpoRes.Competitors.DNS2", dt.Rows.Count)
 
-        sSQL = "SELECT DISTINCT txtNat FROM tabCom WHERE txtStatusT = 'DNF2'"
+        sSQL = "SELECT * FROM tabCom WHERE txtStatusT = 'DNF2'"
         dt = clsDB.getDatas(sSQL, conn)
         LL.Variables.Add("SpoRes.Competitors.DNF2", dt.Rows.Count)
 
-        sSQL = "SELECT DISTINCT txtNat FROM tabCom WHERE txtStatusT = 'DSQ2'"
+        sSQL = "SELECT * FROM tabCom WHERE txtStatusT = 'DSQ2'"
         dt = clsDB.getDatas(sSQL, conn)
         LL.Variables.Add("SpoRes.Competitors.DSQ2", dt.Rows.Count)
 

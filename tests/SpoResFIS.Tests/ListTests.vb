@@ -74,6 +74,9 @@ Public Class ListTests
         Assert.Contains("SpoRes.PreparedRun2 = True", second)
         Assert.True(second.IndexOf("HUBER Anton") < second.IndexOf("MEIER Beat"))
         Assert.DoesNotContain("ROSSI Carlo", second)
+        ' Each status count is of competitors: two of one nation give 2.
+        Execute("UPDATE tabCom SET txtStatusT = 'DNF1', txtNat = 'FRA' WHERE txtLstName = 'ROSSI'")
+        Assert.Contains("SpoRes.Competitors.DNF1 = 2", Press(list.llpcPrintEntryList, list.btnSL1Run).Single())
     End Sub
 
     <Fact>
