@@ -58,8 +58,17 @@ namespace valdaLio
                     con.streamR = new StreamReader(con.stream);
                     con.streamW = new StreamWriter(con.stream);
                     // The first line a client sends becomes its ClientInfo name. Until that line
-                    // arrives, the accept loop is blocked and no other client can connect.
-                    con.ClientInfo = con.streamR.ReadLine();
+                    // arrives, the accept loop is blocked and no other client can connect. A client
+                    // that fails before it is let go, and the loop goes on.
+                    try
+                    {
+                        con.ClientInfo = con.streamR.ReadLine();
+                    }
+                    catch (IOException)
+                    {
+                        tcpClient.Close();
+                        continue;
+                    }
                     lock (Clients)
                         Clients.Add(con);
                     // Each connection gets its own reader thread. A null argument becomes a
