@@ -171,6 +171,17 @@ Public Class frmComp
         objDA.UpdateCommand = mCmd.GetUpdateCommand
         objDA.InsertCommand = mCmd.GetInsertCommand
         objDA.DeleteCommand = mCmd.GetDeleteCommand
+        AddHandler objDA.RowUpdated, AddressOf objDA_RowUpdated
+    End Sub
+
+    ''' <summary>
+    ''' An inserted row takes the CompID the database gave it, so that its later updates and deletes
+    ''' in this screen find it.
+    ''' </summary>
+    Private Sub objDA_RowUpdated(ByVal sender As Object, ByVal e As Common.RowUpdatedEventArgs)
+        If e.StatementType = StatementType.Insert AndAlso e.Status = UpdateStatus.Continue Then
+            e.Row("CompID") = New OleDbCommand("SELECT @@IDENTITY", e.Command.Connection).ExecuteScalar()
+        End If
     End Sub
 
     ''' <summary>
@@ -302,8 +313,8 @@ Public Class frmComp
                 ds.Tables("tabCom").AcceptChanges()
 
 
-            Catch
-
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
         End If 'Delete
 

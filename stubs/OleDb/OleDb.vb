@@ -273,13 +273,13 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ''' <summary>
-        ''' Access SQL to SQLite SQL, outside string literals: '&amp;' joins text ('||'), and table
-        ''' names with a file extension (COM.csv) are bracketed.
+        ''' Access SQL to SQLite SQL, outside string literals: '&amp;' joins text ('||'), table
+        ''' names with a file extension (COM.csv) are bracketed, and @@IDENTITY is the last key inserted.
         ''' </summary>
         Friend Shared Function ToSqlite(ByVal sql As String) As String
             Dim parts = Regex.Split(sql, "('(?:[^']|'')*')")
             For i As Integer = 0 To parts.Length - 1 Step 2
-                parts(i) = parts(i).Replace("&", "||")
+                parts(i) = parts(i).Replace("&", "||").Replace("@@IDENTITY", "last_insert_rowid()")
                 parts(i) = Regex.Replace(parts(i), "(?<![\[\w.])(\w+\.(csv|txt))\b", "[$1]", RegexOptions.IgnoreCase)
             Next
             Return String.Concat(parts)
@@ -476,6 +476,7 @@ Namespace Global.System.Data.OleDb
         Inherits DbDataAdapter
 
         Public Event RowUpdating(ByVal sender As Object, ByVal e As RowUpdatingEventArgs)
+        Public Event RowUpdated(ByVal sender As Object, ByVal e As RowUpdatedEventArgs)
 
         Public Sub New()
         End Sub
@@ -528,18 +529,8 @@ Namespace Global.System.Data.OleDb
             RaiseEvent RowUpdating(Me, value)
         End Sub
 
-        ''' <summary>An inserted row takes the key the database gave it, so that later updates of the row find it.</summary>
         Protected Overrides Sub OnRowUpdated(ByVal value As RowUpdatedEventArgs)
-            Dim insert = Regex.Match(If(value.Command?.CommandText, ""), "^INSERT INTO \[?(\w+)")
-            If value.StatementType <> StatementType.Insert OrElse value.Status <> UpdateStatus.Continue OrElse Not insert.Success Then Return
-            Dim conn = CType(value.Command.Connection, OleDbConnection).Inner
-            Using cmd As New SqliteCommand("SELECT name, last_insert_rowid() FROM pragma_table_info('" & insert.Groups(1).Value & "') WHERE pk = 1", conn)
-                Using rd = cmd.ExecuteReader()
-                    If rd.Read() AndAlso value.Row.Table.Columns.Contains(rd.GetString(0)) AndAlso value.Row.IsNull(rd.GetString(0)) Then
-                        value.Row(rd.GetString(0)) = rd.GetInt64(1)
-                    End If
-                End Using
-            End Using
+            RaiseEvent RowUpdated(Me, value)
         End Sub
     End Class
 

@@ -111,6 +111,15 @@ Public Class CompetitorTests
         Assert.Equal("ANTON", com.Rows(0)("txtFstName"))
         Assert.Equal(12.5, com.Rows(0)("numPtsAct"))
         Assert.Equal(DBNull.Value, com.Rows(0)("numPtsECDisc"))
+
+        ' A delete that the database refuses is reported.
+        Execute("CREATE TRIGGER refuse BEFORE DELETE ON tabCom BEGIN SELECT RAISE(ABORT, 'refused'); END")
+        comp = OpenScreen(Of frmComp)(frmMain.enumWindows.Competitors)
+        comp.dgvComp.ClearSelection()
+        comp.dgvComp.Rows(0).Selected = True
+        Dim answer = AnswerDialog("OK")
+        CallHidden(GetType(Control), comp.dgvComp, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+        Assert.False(answer.Enabled)
     End Sub
 
 End Class

@@ -4,7 +4,7 @@
 ''' </summary>
 Friend Module Dialogs
 
-    Friend Sub AnswerDialog(ByVal button As String, Optional ByVal fileName As String = Nothing)
+    Friend Function AnswerDialog(ByVal button As String, Optional ByVal fileName As String = Nothing) As Timer
         Dim timer As New Timer With {.Interval = 100}
         Dim shown As Diagnostics.Stopwatch = Nothing
         AddHandler timer.Tick,
@@ -24,7 +24,8 @@ Friend Module Dialogs
                 Next
             End Sub
         timer.Start()
-    End Sub
+        Return timer
+    End Function
 
     ''' <summary>A control that the form's designer declares Private, by its name.</summary>
     Friend Function Control(Of T)(ByVal form As Form, ByVal name As String) As T
