@@ -120,7 +120,9 @@ Public Class TimingTests
             CallHidden(GetType(frmTiming), timing, "ProcessPort", " 0003 C0  10:30:00.00", "1")
             ' The run time at the split makes a total of 60.00 + 31.00, compared with the leader's 89.00 at that split.
             CallHidden(GetType(frmTiming), timing, "ProcessPort", " 0003 c2  00:00:31.00", "1")
-            FisHost.Pump(Function() host.Lines.Any(Function(l) l.Contains("<diff>")))
+            ' Both packets, the start and the split, are answered before the connection closes.
+            Dim packets = Field(Of List(Of FisPacket))(timing, "fisPackets")
+            FisHost.Pump(Function() packets.Count = 2 AndAlso packets.All(Function(p) p.Acknowledged))
             Assert.Contains(host.Lines, Function(l) l.Contains("<diff>2.00</diff>"))
             timing.btnFisConnOpen.PerformClick()
             FisHost.Pump(Function() timing.btnFisConnOpen.Text = "open connection")
